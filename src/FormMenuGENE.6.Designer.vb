@@ -1,0 +1,67 @@
+Partial Class FormMenuGENE
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CheckBox_PISTE_MI_G_SCRATCH As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_PISTE_S_MI_G_SCRATCH As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_PISTE_MI_G_POINTS As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_PISTE_S_MI_G_POINTS As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_PISTE_MI_G_VITESSE As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_MI_G_ROUTE As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_S_MI_G_ROUTE As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_MI_G_VITESSE_P As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_MI_G_VITESSE_T As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_MI_G_CYCLO_P As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_MI_G_CYCLO_T As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_MI_G_JEUX As System.Windows.Forms.CheckBox
+    Friend WithEvents PictureFleche2 As System.Windows.Forms.PictureBox
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents ToolStripMenuSecours As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItemImportV2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItemExport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuPrinter As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Emargement As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Emargement_PL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Emargement_PO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Emargement_PU As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Emargement_BE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Emargement_BE_F As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Emargement_MI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Emargement_MI_G As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PU As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_BE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_BE_F As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_MI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_MI_F As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_ClassInd As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_ClassInd_PL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_ClassInd_PO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_ClassInd_PU As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_ClassInd_BE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_ClassInd_BE_F As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_ClassInd_MI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_ClassInd_MI_F As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_ClassClub As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PL_JEUX As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PL_CYCLO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PL_VITESSE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PL_ROUTE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PL_POINTS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PL_SCRATCH As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PL_ELIMINATION As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PO_JEUX As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PO_CYCLO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PO_VITESSE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PO_ROUTE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PO_POINTS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PO_SCRATCH As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PO_ELIMINATION As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PU_JEUX As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PU_CYCLO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PU_VITESSE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PU_ROUTE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PU_POINTS As System.Windows.Forms.ToolStripMenuItem
+
+End Class

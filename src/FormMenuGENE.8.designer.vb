@@ -1,0 +1,56 @@
+Partial Class FormMenuGENE
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PictureFleche1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureFleche3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureFleche4 As System.Windows.Forms.PictureBox
+    Friend WithEvents ButtonEXCELPDF As System.Windows.Forms.Button
+    Friend WithEvents CheckBox_ROUTE_MI_F_MECA As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_MI_G_MECA As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_BE_F_MECA As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_BE_G_MECA As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_MI_MECA As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_BE_MECA As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_PU_MECA As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_PO_MECA As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_PL_MECA As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolStripMenuItem_Course_PL_MECA As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PO_MECA As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PU_MECA As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_BE_MECA As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_BE_G_MECA As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_BE_F_MECA As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_MI_MECA As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_MI_G_MECA As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_MI_F_MECA As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PanelEntete As System.Windows.Forms.Panel
+    Friend WithEvents TextBoxNameEpreuve As System.Windows.Forms.TextBox
+    Friend WithEvents LabelNameEpreuve As System.Windows.Forms.Label
+    Friend WithEvents LabelDateEpreuve As System.Windows.Forms.Label
+    Friend WithEvents TextBoxDateEpreuve As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonEtatResultat As System.Windows.Forms.Button
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem_EtatResultat As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ButtonFicheSecurite As System.Windows.Forms.Button
+    Friend WithEvents ToolStripMenuItem_FicheSecurite As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxLieuEpreuve As System.Windows.Forms.TextBox
+    Friend WithEvents ToolStripMenuItem_Course_PL_QCM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PO_QCM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_PU_QCM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_BE_QCM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_BE_G_QCM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_BE_F_QCM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_MI_QCM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_MI_G_QCM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Course_MI_F_QCM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CheckBox_ROUTE_MI_F_QCM As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_MI_G_QCM As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_BE_F_QCM As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_BE_G_QCM As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_MI_QCM As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_BE_QCM As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_PU_QCM As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_PO_QCM As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_ROUTE_PL_QCM As System.Windows.Forms.CheckBox
+End Class
