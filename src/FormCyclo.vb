@@ -56,7 +56,7 @@ Public Class FormCyclo
     'Procedure de chargement de l'image du bouton quitter
     Private Sub ButtonExit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Charger l'image du bouton quitter
-        ButtonExit.BackgroundImage = Image.FromFile(FormMenuGENE.sGlobalDirectoryPathImage & "\" & "Exit.jpg")
+        ButtonExit.BackgroundImage = Image.FromFile((FormMenuGENE.sGlobalDirectoryPathImage & "\" & "Exit.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
         ButtonExit.BackgroundImageLayout = ImageLayout.Center
     End Sub
 
@@ -66,10 +66,10 @@ Public Class FormCyclo
         ' d'afficher la fenêtre pour que l'image grise ou bleue corresponde.
         If ButtonPrecedant.Enabled = False Then
             'Charger l'image désactivé
-            ButtonPrecedant.BackgroundImage = Image.FromFile(FormMenuGENE.sGlobalDirectoryPathImage & "\" & "PictureFlecheHautGris.jpg")
+            ButtonPrecedant.BackgroundImage = Image.FromFile((FormMenuGENE.sGlobalDirectoryPathImage & "\" & "PictureFlecheHautGris.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
         Else
             'Charger l'image normale
-            ButtonPrecedant.BackgroundImage = Image.FromFile(FormMenuGENE.sGlobalDirectoryPathImage & "\" & "PictureFlecheHautBleu.jpg")
+            ButtonPrecedant.BackgroundImage = Image.FromFile((FormMenuGENE.sGlobalDirectoryPathImage & "\" & "PictureFlecheHautBleu.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
         End If
         ButtonPrecedant.BackgroundImageLayout = ImageLayout.Center
     End Sub
@@ -79,10 +79,10 @@ Public Class FormCyclo
         ' Même règle que pour le bouton précédent : Enabled doit être fixé avant l'affichage.
         If ButtonSuivant.Enabled = False Then
             'Charger l'image désactivé
-            ButtonSuivant.BackgroundImage = Image.FromFile(FormMenuGENE.sGlobalDirectoryPathImage & "\" & "PictureFlecheBasGris.jpg")
+            ButtonSuivant.BackgroundImage = Image.FromFile((FormMenuGENE.sGlobalDirectoryPathImage & "\" & "PictureFlecheBasGris.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
         Else
             'Charger l'image normale
-            ButtonSuivant.BackgroundImage = Image.FromFile(FormMenuGENE.sGlobalDirectoryPathImage & "\" & "PictureFlecheBasBleu.jpg")
+            ButtonSuivant.BackgroundImage = Image.FromFile((FormMenuGENE.sGlobalDirectoryPathImage & "\" & "PictureFlecheBasBleu.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
         End If
         ButtonSuivant.BackgroundImageLayout = ImageLayout.Center
     End Sub

@@ -54,7 +54,7 @@ Public Class FormJeux
     Private Sub ButtonExit_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         'Les images
-        ButtonExit.BackgroundImage = Image.FromFile(FormMenuGENE.sGlobalDirectoryPathImage + "\" + "Exit" + ".jpg")
+        ButtonExit.BackgroundImage = Image.FromFile((FormMenuGENE.sGlobalDirectoryPathImage + "\" + "Exit" + ".jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
         ButtonExit.BackgroundImageLayout = ImageLayout.Center
 
     End Sub
@@ -67,9 +67,9 @@ Public Class FormJeux
 
         'Les flèches
         If ButtonPrecedant.Enabled = False Then
-            ButtonPrecedant.BackgroundImage = Image.FromFile(FormMenuGENE.sGlobalDirectoryPathImage + "\" + "PictureFlecheHautGris" + ".jpg")
+            ButtonPrecedant.BackgroundImage = Image.FromFile((FormMenuGENE.sGlobalDirectoryPathImage + "\" + "PictureFlecheHautGris" + ".jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
         Else
-            ButtonPrecedant.BackgroundImage = Image.FromFile(FormMenuGENE.sGlobalDirectoryPathImage + "\" + "PictureFlecheHautBleu" + ".jpg")
+            ButtonPrecedant.BackgroundImage = Image.FromFile((FormMenuGENE.sGlobalDirectoryPathImage + "\" + "PictureFlecheHautBleu" + ".jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
         End If
 
 
@@ -84,9 +84,9 @@ Public Class FormJeux
 
         'Flèches
         If ButtonSuivant.Enabled = False Then
-            ButtonSuivant.BackgroundImage = Image.FromFile(FormMenuGENE.sGlobalDirectoryPathImage + "\" + "PictureFlecheBasGris" + ".jpg")
+            ButtonSuivant.BackgroundImage = Image.FromFile((FormMenuGENE.sGlobalDirectoryPathImage + "\" + "PictureFlecheBasGris" + ".jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
         Else
-            ButtonSuivant.BackgroundImage = Image.FromFile(FormMenuGENE.sGlobalDirectoryPathImage + "\" + "PictureFlecheBasBleu" + ".jpg")
+            ButtonSuivant.BackgroundImage = Image.FromFile((FormMenuGENE.sGlobalDirectoryPathImage + "\" + "PictureFlecheBasBleu" + ".jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
         End If
 
         ButtonSuivant.BackgroundImageLayout = ImageLayout.Center

@@ -47,7 +47,7 @@ Public Class FormMECA
 
 		'Chargement Image sur Button
 
-		ButtonExit.BackgroundImage = Image.FromFile(My.Forms.FormMenuGENE.sGlobalDirectoryPathImage + "\Exit.jpg")
+		ButtonExit.BackgroundImage = Image.FromFile((My.Forms.FormMenuGENE.sGlobalDirectoryPathImage + "\Exit.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
 		ButtonExit.BackgroundImageLayout = ImageLayout.Center 'Change Layout
 
 	End Sub
@@ -60,7 +60,7 @@ Public Class FormMECA
 
 		'Chargement Image sur Button
 
-		If ButtonPrecedant.Enabled = False Then ButtonPrecedant.BackgroundImage = Image.FromFile(My.Forms.FormMenuGENE.sGlobalDirectoryPathImage + "\PictureFlecheHautGris.jpg") Else ButtonPrecedant.BackgroundImage = Image.FromFile(My.Forms.FormMenuGENE.sGlobalDirectoryPathImage + "\PictureFlecheHautBleu.jpg")
+		If ButtonPrecedant.Enabled = False Then ButtonPrecedant.BackgroundImage = Image.FromFile((My.Forms.FormMenuGENE.sGlobalDirectoryPathImage + "\PictureFlecheHautGris.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar)) Else ButtonPrecedant.BackgroundImage = Image.FromFile((My.Forms.FormMenuGENE.sGlobalDirectoryPathImage + "\PictureFlecheHautBleu.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
 		ButtonPrecedant.BackgroundImageLayout = ImageLayout.Center 'Change Layout
 
 	End Sub
@@ -69,7 +69,7 @@ Public Class FormMECA
 
 		'Chargement Image sur Button
 
-		If ButtonSuivant.Enabled = False Then ButtonSuivant.BackgroundImage = Image.FromFile(My.Forms.FormMenuGENE.sGlobalDirectoryPathImage + "\PictureFlecheBasGris.jpg") Else ButtonSuivant.BackgroundImage = Image.FromFile(My.Forms.FormMenuGENE.sGlobalDirectoryPathImage + "\PictureFlecheBasBleu.jpg")
+		If ButtonSuivant.Enabled = False Then ButtonSuivant.BackgroundImage = Image.FromFile((My.Forms.FormMenuGENE.sGlobalDirectoryPathImage + "\PictureFlecheBasGris.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar)) Else ButtonSuivant.BackgroundImage = Image.FromFile((My.Forms.FormMenuGENE.sGlobalDirectoryPathImage + "\PictureFlecheBasBleu.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
 		ButtonSuivant.BackgroundImageLayout = ImageLayout.Center 'Change Layout
 
 	End Sub

@@ -13,12 +13,12 @@ Partial Public Class FormMenuGENE
     ''' <summary>
     ''' Every count starts at 0, and the keys are the same as those of dictionaryCategories2.
     ''' </summary>
-    Dim dictionaryCategories1 As New Dictionary(Of String, Integer) ' Nombre d'equipage dans cette categorie
-    Dim dictionaryCategories2 As New Dictionary(Of String, String) ' Abreviation de la categorie dans le fichier
-    Dim dictionaryCategories3 As New Dictionary(Of String, String) ' Abreviation dans le fichier vers categorie
-    Dim dictionaryAnnee As New Dictionary(Of Integer, String) ' Annee vers nom Categorie
-    Dim dictionaryNomFicCourse As New Dictionary(Of String, String) ' Nom Course vers Nom fichier de sauvegarde
-    Dim dictionaryNbCatCourse As New Dictionary(Of String, Integer)
+    Public dictionaryCategories1 As New Dictionary(Of String, Integer) ' Nombre d'equipage dans cette categorie
+    Public dictionaryCategories2 As New Dictionary(Of String, String) ' Abreviation de la categorie dans le fichier
+    Public dictionaryCategories3 As New Dictionary(Of String, String) ' Abreviation dans le fichier vers categorie
+    Public dictionaryAnnee As New Dictionary(Of Integer, String) ' Annee vers nom Categorie
+    Public dictionaryNomFicCourse As New Dictionary(Of String, String) ' Nom Course vers Nom fichier de sauvegarde
+    Public dictionaryNbCatCourse As New Dictionary(Of String, Integer)
 
     Public Sub New()
 
@@ -175,7 +175,7 @@ Partial Public Class FormMenuGENE
         End If
         ' Bitmap.FromFile keeps the file open while the image lives, so the file cannot be
         ' replaced or deleted while the form shows it.
-        PictureLogoComite.BackgroundImage = System.Drawing.Bitmap.FromFile(sGlobalDirectoryPathImage & "\" & sReturn)
+        PictureLogoComite.BackgroundImage = System.Drawing.Bitmap.FromFile((sGlobalDirectoryPathImage & "\" & sReturn).Replace("\"c, IO.Path.DirectorySeparatorChar))
         PictureLogoComite.BackgroundImageLayout = ImageLayout.Center
         ' The box takes the image's own size, so the logo is neither cropped nor scaled.
         PictureLogoComite.Width = PictureLogoComite.BackgroundImage.Size.Width
@@ -255,7 +255,7 @@ Partial Public Class FormMenuGENE
         End If
         ' Bitmap.FromFile keeps the file open while the image lives, so the file cannot be
         ' replaced or deleted while the form shows it.
-        PictureMaillot.BackgroundImage = System.Drawing.Bitmap.FromFile(sGlobalDirectoryPathImage & "\" & sReturn)
+        PictureMaillot.BackgroundImage = System.Drawing.Bitmap.FromFile((sGlobalDirectoryPathImage & "\" & sReturn).Replace("\"c, IO.Path.DirectorySeparatorChar))
         PictureMaillot.BackgroundImageLayout = ImageLayout.Center
         PictureMaillot.Width = PictureMaillot.BackgroundImage.Size.Width
         PictureMaillot.Height = PictureMaillot.BackgroundImage.Size.Height
@@ -306,7 +306,7 @@ Partial Public Class FormMenuGENE
         PanelGrilles.BackColor = Color.White
         ' Bitmap.FromFile keeps the file open while the image lives, so the file cannot be
         ' replaced or deleted while the form shows it.
-        PanelGrilles.BackgroundImage = System.Drawing.Bitmap.FromFile(sGlobalDirectoryPathImage & "\" & sReturn)
+        PanelGrilles.BackgroundImage = System.Drawing.Bitmap.FromFile((sGlobalDirectoryPathImage & "\" & sReturn).Replace("\"c, IO.Path.DirectorySeparatorChar))
         PanelGrilles.BackgroundImageLayout = ImageLayout.Center
         PanelGrilles.Width = PanelGrilles.BackgroundImage.Size.Width
         PanelGrilles.Height = PanelGrilles.BackgroundImage.Size.Height
@@ -380,28 +380,28 @@ Partial Public Class FormMenuGENE
     Private Sub PictureFleche1_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' This file is not checked with File.Exists first, so a missing file raises the FromFile
         ' exception rather than an error box.
-        PictureFleche1.BackgroundImage = System.Drawing.Bitmap.FromFile(sGlobalDirectoryPathImage & "\PictureFleche1.jpg")
+        PictureFleche1.BackgroundImage = System.Drawing.Bitmap.FromFile((sGlobalDirectoryPathImage & "\PictureFleche1.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
         PictureFleche1.BackgroundImageLayout = ImageLayout.Center
     End Sub
 
     Private Sub PictureFleche2_Load(sender As Object, e As EventArgs) Handles Me.Load
-        PictureFleche2.BackgroundImage = System.Drawing.Bitmap.FromFile(sGlobalDirectoryPathImage & "\PictureFleche2.jpg")
+        PictureFleche2.BackgroundImage = System.Drawing.Bitmap.FromFile((sGlobalDirectoryPathImage & "\PictureFleche2.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
         PictureFleche2.BackgroundImageLayout = ImageLayout.Center
     End Sub
 
     Private Sub PictureFleche3_Load(sender As Object, e As EventArgs) Handles Me.Load
-        PictureFleche3.BackgroundImage = System.Drawing.Bitmap.FromFile(sGlobalDirectoryPathImage & "\PictureFleche3.jpg")
+        PictureFleche3.BackgroundImage = System.Drawing.Bitmap.FromFile((sGlobalDirectoryPathImage & "\PictureFleche3.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
         PictureFleche3.BackgroundImageLayout = ImageLayout.Center
     End Sub
 
     Private Sub PictureFleche4_Load(sender As Object, e As EventArgs) Handles Me.Load
-        PictureFleche4.BackgroundImage = System.Drawing.Bitmap.FromFile(sGlobalDirectoryPathImage & "\PictureFleche4.jpg")
+        PictureFleche4.BackgroundImage = System.Drawing.Bitmap.FromFile((sGlobalDirectoryPathImage & "\PictureFleche4.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
         PictureFleche4.BackgroundImageLayout = ImageLayout.Center
     End Sub
 
     Private Sub PictureFleche5_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' The file name differs from the control name, unlike the other four arrows.
-        PictureFleche5.BackgroundImage = System.Drawing.Bitmap.FromFile(sGlobalDirectoryPathImage & "\PictureFlecheBasBleu.jpg")
+        PictureFleche5.BackgroundImage = System.Drawing.Bitmap.FromFile((sGlobalDirectoryPathImage & "\PictureFlecheBasBleu.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
         PictureFleche5.BackgroundImageLayout = ImageLayout.Center
     End Sub
 

@@ -58,7 +58,7 @@ Partial Public Class FormMenuGENE
             MessageBox.Show("ERROR 00072 : <Load> (" & sGlobalDirectoryPathImage & "\" & sValueChar & ")", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End
         End If
-        ButtonAddDelCoureurs.BackgroundImage = System.Drawing.Image.FromFile(sGlobalDirectoryPathImage & "\" & sValueChar)
+        ButtonAddDelCoureurs.BackgroundImage = System.Drawing.Image.FromFile((sGlobalDirectoryPathImage & "\" & sValueChar).Replace("\"c, IO.Path.DirectorySeparatorChar))
         ButtonAddDelCoureurs.BackgroundImageLayout = ImageLayout.Center
 
     End Sub
@@ -207,6 +207,8 @@ Partial Public Class FormMenuGENE
     ''' </summary>
     Private Sub FormMenuGENE_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         'Display setting of module : Menu
+        ' Mono raises Shown again at every Visible = True: the body runs once, as on .NET
+        RemoveHandler Me.Shown, AddressOf FormMenuGENE_Shown
 
         Me.Visible = False
 
@@ -565,6 +567,152 @@ Partial Public Class FormMenuGENE
         ' The ENABLED key "RadioButtonEquipe" stores the team choice (checked state), not an
         ' enabled flag.
         WritePrivateProfileString("ENABLED", "RadioButtonEquipe", RadioButtonEquipeOUI.Checked.ToString, sGlobalDirectoryPathINI & "\Logiciel-EcoleVelo.ini")
+
+    End Sub
+
+    ' ************************************************************
+    ' * Grilles ROUTE / PISTE : etat des CheckBox
+    ' ************************************************************
+
+    Private Sub PanelGrilles_CheckBox(ByVal sType As String)
+
+        Dim lSizeOut As Long
+        Dim sValueChar As String
+
+        For Each current As CheckBox In PanelGrilles.Controls.OfType(Of CheckBox)()
+            If current.Name.StartsWith("CheckBox_" & sType & "_") Then
+
+                ' Les changements faits ici n'ouvrent pas de feuille de course
+                RemoveHandler current.CheckedChanged, AddressOf onCheckedChangedCheckBox
+
+                sValueChar = Space(255)
+                lSizeOut = GetPrivateProfileString("CHECKED-" & sType, current.Name, "False", sValueChar, 255, sGlobalFullNameINI)
+                current.Checked = CBool(Strings.Left(sValueChar, CInt(lSizeOut)))
+
+                If bLockLogiciel = True Then
+                    current.Enabled = False
+                ElseIf ButtonValEpreuves.Enabled = True Then
+                    ' Avant validation : suit le RadioButton de la grille
+                    If sType = "ROUTE" Then
+                        current.Enabled = RadioButtonRoute.Checked
+                    Else
+                        current.Enabled = RadioButtonPiste.Checked
+                    End If
+                Else
+                    ' Apres validation : seules les courses cochees, une fois les coureurs importes
+                    current.Enabled = current.Checked And Not ButtonImpCoureurs.Enabled And Not ButtonImpEngInternet.Enabled
+                End If
+
+                AddHandler current.CheckedChanged, AddressOf onCheckedChangedCheckBox
+            End If
+        Next
+
+        ' Categories utilisees (-1) : une course hors serie cochee en ROUTE ou en PISTE
+        For Each pair As KeyValuePair(Of String, String) In dictionaryCategories3
+            dictionaryCategories1(pair.Value) = 0
+        Next
+        For Each current As CheckBox In PanelGrilles.Controls.OfType(Of CheckBox)()
+            If current.Checked And current.Name.Contains("_S_") = False Then
+                Dim sCategorie As String = Categorie_CheckBox(current.Name.Replace("CheckBox_", ""))
+                If sCategorie <> "" Then dictionaryCategories1(dictionaryCategories3(sCategorie)) = -1
+            End If
+        Next
+
+    End Sub
+
+    ''' <summary>
+    ''' Code de la categorie d'une course : "ROUTE_BE_F_CYCLO_P" donne "BE_F", "PISTE_PO_VITESSE"
+    ''' donne "PO", "" hors categorie.
+    ''' </summary>
+    Private Function Categorie_CheckBox(ByVal sNomCourse As String) As String
+        Dim aPart() As String = sNomCourse.Split("_"c)
+        Dim sCategorie As String = aPart(1)
+        If aPart.Length > 3 AndAlso (aPart(2) = "G" Or aPart(2) = "F") Then sCategorie = sCategorie & "_" & aPart(2)
+        If dictionaryCategories3.ContainsKey(sCategorie) = False Then sCategorie = ""
+        Return sCategorie
+    End Function
+
+    ' ************************************************************
+    ' * Menu IMPRESSION
+    ' ************************************************************
+
+    Private Sub Activation_Menu_Printer()
+
+        Dim lSizeOut As Long
+        Dim sValueChar As String
+        Dim bImport As Boolean = True
+        Dim bClassClub As Boolean = False
+
+        ' Coureurs importes : validation et imports faits (lus dans le fichier INI, car sous
+        ' verrouillage tous les boutons sont desactives)
+        For Each sKey As String In {"ButtonValEpreuves", "ButtonImpCoureurs", "ButtonImpEngInternet", "ButtonClassClub", "RadioButtonEquipe"}
+            sValueChar = Space(255)
+            lSizeOut = GetPrivateProfileString("ENABLED", sKey, "", sValueChar, 255, sGlobalFullNameINI)
+            sValueChar = Strings.Left(sValueChar, CInt(lSizeOut))
+            If sKey = "ButtonClassClub" Then
+                bClassClub = (sValueChar = "False")
+            ElseIf sKey = "RadioButtonEquipe" Then
+                bClassClub = bClassClub And sValueChar = "True"
+            ElseIf sValueChar <> "False" Then
+                bImport = False
+            End If
+        Next
+
+        ' Fichiers de course, et nombre de categories Club par course (comme Import_Coureurs)
+        dictionaryNomFicCourse.Clear()
+        dictionaryNbCatCourse.Clear()
+        For Each current As CheckBox In PanelGrilles.Controls.OfType(Of CheckBox)()
+            If current.Checked And current.Name.Contains("_S_") = False Then
+                Dim sNomCourse As String = current.Name.Replace("CheckBox_", "")
+                Dim sCategorie As String = Categorie_CheckBox(sNomCourse)
+                If sCategorie <> "" Then
+                    Dim sTypeCourse As String = sNomCourse.Substring(sNomCourse.IndexOf("_" & sCategorie & "_") + sCategorie.Length + 2)
+                    Dim sCourse As String = sTypeCourse.Split("_"c)(0)
+                    dictionaryNomFicCourse.Add(sNomCourse & ".xml", sTypeCourse)
+                    If sCategorie <> "PL" And sCategorie <> "BE_F" And sCategorie <> "MI_F" Then
+                        If dictionaryNbCatCourse.ContainsKey(sCourse) Then
+                            dictionaryNbCatCourse(sCourse) += 1
+                        Else
+                            dictionaryNbCatCourse.Add(sCourse, 1)
+                        End If
+                    End If
+                End If
+            End If
+        Next
+
+        ToolStripMenuPrinter.Enabled = bImport
+        ToolStripMenuItem_Emargement.Enabled = bImport
+        ToolStripMenuItem_Course.Enabled = bImport
+        ToolStripMenuItem_ClassInd.Enabled = bImport
+        ToolStripMenuItem_ClassClub.Enabled = bImport And bClassClub
+        ToolStripMenuItem_DetailClub.Enabled = bImport And bClassClub
+
+        For Each pair As KeyValuePair(Of String, String) In dictionaryCategories3
+            Dim bCategorie As Boolean = (dictionaryCategories1(pair.Value) = -1)
+            Dim oEmargement As ToolStripMenuItem = ToolStripMenuItem_Emargement.DropDownItems("ToolStripMenuItem_Emargement_" & pair.Key)
+            Dim oClassInd As ToolStripMenuItem = ToolStripMenuItem_ClassInd.DropDownItems("ToolStripMenuItem_ClassInd_" & pair.Key)
+            Dim oCourse As ToolStripMenuItem = ToolStripMenuItem_Course.DropDownItems("ToolStripMenuItem_Course_" & pair.Key)
+            oEmargement.Visible = bCategorie
+            oClassInd.Visible = bCategorie
+            oCourse.Visible = bCategorie
+            RemoveHandler oEmargement.Click, AddressOf onClickMenuPrinterEmargement
+            AddHandler oEmargement.Click, AddressOf onClickMenuPrinterEmargement
+            RemoveHandler oClassInd.Click, AddressOf onClickMenuPrinterClassInd
+            AddHandler oClassInd.Click, AddressOf onClickMenuPrinterClassInd
+
+            ' Courses de la categorie : visibles et actives si cochees
+            For Each oItem As ToolStripMenuItem In oCourse.DropDownItems.OfType(Of ToolStripMenuItem)()
+                Dim sCourse As String = oItem.Name.Replace("ToolStripMenuItem_Course_" & pair.Key & "_", "")
+                Dim bCourse As Boolean = False
+                For Each kvpNomFic As KeyValuePair(Of String, String) In dictionaryNomFicCourse
+                    If Categorie_CheckBox(kvpNomFic.Key) = pair.Key And kvpNomFic.Value.Split("_"c)(0) = sCourse Then bCourse = True
+                Next
+                oItem.Visible = bCourse
+                oItem.Enabled = bCourse
+                RemoveHandler oItem.Click, AddressOf onClickMenuPrinterCourse
+                AddHandler oItem.Click, AddressOf onClickMenuPrinterCourse
+            Next
+        Next
 
     End Sub
 

@@ -1,11 +1,6 @@
 Partial Public Class FormMenuGENE
     Inherits System.Windows.Forms.Form
 
-#Region "DECLARATION DES VARIABLES - GLOBALES"
-    ' Fonction inscription ou mofidification des valeurs du fichier INI
-    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Long
-#End Region
-
     '******************************************************************************* DEBUT MODULE BOUTONS PRINCIPAUX DU MENU GENERAL *******************************************************************************
     Private Sub ButtonImpEngInternet_Click(sender As Object, e As EventArgs) Handles ButtonImpEngInternet.Click
 
@@ -170,6 +165,7 @@ Partial Public Class FormMenuGENE
         ' BOUTON DISABLED via le fichier INI
         Call WritePrivateProfileString("ENABLED", "ButtonEXCELPDF", False, sGlobalDirectoryPathINI & "\Logiciel-EcoleVelo.ini")
 
+        bArbitrage = True
         Dim PenaliteClub As New FormPenaliteClub()                                                          ' Ouverture de la fenetre de Pénalité de Club
         PenaliteClub.Show()
     End Sub

@@ -46,7 +46,7 @@ Public Class FormQCM
     End Sub
 
     Private Sub ButtonExit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ButtonExit.BackgroundImage = Image.FromFile(FormMenuGENE.sGlobalDirectoryPathImage & "\Exit.jpg")
+        ButtonExit.BackgroundImage = Image.FromFile((FormMenuGENE.sGlobalDirectoryPathImage & "\Exit.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
         ButtonExit.BackgroundImageLayout = ImageLayout.Center
     End Sub
 
@@ -54,18 +54,18 @@ Public Class FormQCM
         ' The image follows Enabled only at load time, so the caller must set Enabled before
         ' showing the form.
         If (ButtonPrecedant.Enabled = False) Then
-            ButtonPrecedant.BackgroundImage = Image.FromFile(FormMenuGENE.sGlobalDirectoryPathImage & "\PictureFlecheHautGris.jpg")
+            ButtonPrecedant.BackgroundImage = Image.FromFile((FormMenuGENE.sGlobalDirectoryPathImage & "\PictureFlecheHautGris.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
         Else
-            ButtonPrecedant.BackgroundImage = Image.FromFile(FormMenuGENE.sGlobalDirectoryPathImage & "\PictureFlecheHautBleu.jpg")
+            ButtonPrecedant.BackgroundImage = Image.FromFile((FormMenuGENE.sGlobalDirectoryPathImage & "\PictureFlecheHautBleu.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
         End If
         ButtonPrecedant.BackgroundImageLayout = ImageLayout.Center
     End Sub
 
     Private Sub ButtonSuivant_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If (ButtonSuivant.Enabled = False) Then
-            ButtonSuivant.BackgroundImage = Image.FromFile(FormMenuGENE.sGlobalDirectoryPathImage & "\PictureFlecheBasGris.jpg")
+            ButtonSuivant.BackgroundImage = Image.FromFile((FormMenuGENE.sGlobalDirectoryPathImage & "\PictureFlecheBasGris.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
         Else
-            ButtonSuivant.BackgroundImage = Image.FromFile(FormMenuGENE.sGlobalDirectoryPathImage & "\PictureFlecheBasBleu.jpg")
+            ButtonSuivant.BackgroundImage = Image.FromFile((FormMenuGENE.sGlobalDirectoryPathImage & "\PictureFlecheBasBleu.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
         End If
         ButtonSuivant.BackgroundImageLayout = ImageLayout.Center
     End Sub

@@ -42,7 +42,7 @@ Public Class FormVitesse
     '----------------------------------------------------------------------------------------------'
     Private Sub ButtonExit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Image.FromFile throws if the file is missing, which stops this Load handler.
-        ButtonExit.BackgroundImage = Image.FromFile(FormMenuGENE.sGlobalDirectoryPathImage + "\Exit.jpg")            ' Chargement de l'image de fond de bouton.
+        ButtonExit.BackgroundImage = Image.FromFile((FormMenuGENE.sGlobalDirectoryPathImage + "\Exit.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))            ' Chargement de l'image de fond de bouton.
         ButtonExit.BackgroundImageLayout = ImageLayout.Center                                       ' Image au centre.
     End Sub
     '----------------------------------------------------------------------------------------------'
@@ -50,18 +50,18 @@ Public Class FormVitesse
         ' The image is chosen only once, at load, so the caller must set Enabled before the form
         ' is shown.
         If ButtonPrecedant.Enabled = False Then
-            ButtonPrecedant.BackgroundImage = Image.FromFile(FormMenuGENE.sGlobalDirectoryPathImage + "\PictureFlecheHautGris.jpg")          ' Chargement de l'image de fond de bouton.
+            ButtonPrecedant.BackgroundImage = Image.FromFile((FormMenuGENE.sGlobalDirectoryPathImage + "\PictureFlecheHautGris.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))          ' Chargement de l'image de fond de bouton.
         Else
-            ButtonPrecedant.BackgroundImage = Image.FromFile(FormMenuGENE.sGlobalDirectoryPathImage + "\PictureFlecheHautBleu.jpg")          ' Chargement de l'image de fond de bouton.
+            ButtonPrecedant.BackgroundImage = Image.FromFile((FormMenuGENE.sGlobalDirectoryPathImage + "\PictureFlecheHautBleu.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))          ' Chargement de l'image de fond de bouton.
         End If
         ButtonPrecedant.BackgroundImageLayout = ImageLayout.Center
     End Sub
     '----------------------------------------------------------------------------------------------'
     Private Sub ButtonSuivant_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If ButtonSuivant.Enabled = False Then
-            ButtonSuivant.BackgroundImage = Image.FromFile(FormMenuGENE.sGlobalDirectoryPathImage + "\PictureFlecheBasGris.jpg")           ' Chargement de l'image de fond de bouton.
+            ButtonSuivant.BackgroundImage = Image.FromFile((FormMenuGENE.sGlobalDirectoryPathImage + "\PictureFlecheBasGris.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))           ' Chargement de l'image de fond de bouton.
         Else
-            ButtonSuivant.BackgroundImage = Image.FromFile(FormMenuGENE.sGlobalDirectoryPathImage + "\PictureFlecheBasBleu.jpg")           ' Chargement de l'image de fond de bouton.
+            ButtonSuivant.BackgroundImage = Image.FromFile((FormMenuGENE.sGlobalDirectoryPathImage + "\PictureFlecheBasBleu.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))           ' Chargement de l'image de fond de bouton.
         End If
         ButtonSuivant.BackgroundImageLayout = ImageLayout.Center                                    ' Image au centre du bouton.
     End Sub

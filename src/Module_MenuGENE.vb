@@ -2,6 +2,11 @@ Imports System.Runtime.InteropServices
 
 Module Module_MenuGENE
 
+    ' Point d'entree : la fenetre principale est l'instance par defaut FormMenuGENE
+    Sub Main()
+        Application.Run(My.Forms.FormMenuGENE)
+    End Sub
+
     ''' <summary>
     ''' Text after the last occurrence of a. It returns "" when a is absent or ends the string, for
     ''' example After("CheckBox_ROUTE_X", "CheckBox_") gives "ROUTE_X".
@@ -458,5 +463,60 @@ next_oFichier:
 
         Return sLicenceOut
     End Function
+
+    ''' <summary>
+    ''' Apercu avant impression du document (PrintPreviewDialog modal).
+    ''' </summary>
+    Public Sub ApercuImpression(ByVal oDocument As System.Drawing.Printing.PrintDocument)
+        Dim pd As New PrintPreviewDialog
+        pd.Document = oDocument
+        pd.WindowState = FormWindowState.Normal
+        pd.StartPosition = FormStartPosition.CenterScreen
+        pd.ClientSize = New System.Drawing.Size(800, 600)
+        pd.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Dessine une page d'une grille : le titre, les en-tetes de colonnes, puis les lignes a
+    ''' partir de iLigne, reduites a la largeur de la page. iLigne passe a la ligne suivante, et
+    ''' revient a 0 apres la derniere page pour un nouvel apercu.
+    ''' </summary>
+    Public Sub ImprimerPageGrille(ByVal oGrille As DataGridView, ByVal sTitre As String, ByVal oFontTitre As Font, ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef iLigne As Integer)
+        Dim format As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
+        Dim oFont As New Font("Arial", 9)
+        Dim iHauteur As Integer = 25
+        Dim iLargeur As Integer = 0
+        For Each oColonne As DataGridViewColumn In oGrille.Columns
+            iLargeur += oColonne.Width
+        Next
+        Dim dEchelle As Double = Math.Min(1.0, e.MarginBounds.Width / Math.Max(iLargeur, 1))
+
+        e.Graphics.DrawString(sTitre, oFontTitre, Brushes.Black, New RectangleF(e.MarginBounds.Left, e.MarginBounds.Top, e.MarginBounds.Width, 80), format)
+        Dim y As Integer = e.MarginBounds.Top + 80
+
+        ' Ligne -1 : en-tetes de colonnes, repetes sur chaque page
+        Dim iRow As Integer = -1
+        Do
+            Dim x As Single = e.MarginBounds.Left
+            For Each oColonne As DataGridViewColumn In oGrille.Columns
+                Dim rCellule As New RectangleF(x, y, CSng(oColonne.Width * dEchelle), iHauteur)
+                If iRow = -1 Then
+                    e.Graphics.FillRectangle(New SolidBrush(SystemColors.ControlLight), rCellule)
+                    e.Graphics.DrawString(oColonne.HeaderText, oFont, Brushes.Black, rCellule, format)
+                Else
+                    If oGrille.Rows(iRow).DefaultCellStyle.BackColor <> Color.Empty Then e.Graphics.FillRectangle(New SolidBrush(oGrille.Rows(iRow).DefaultCellStyle.BackColor), rCellule)
+                    e.Graphics.DrawString(CStr(oGrille.Rows(iRow).Cells(oColonne.Index).Value), oFont, Brushes.Black, rCellule, format)
+                End If
+                e.Graphics.DrawRectangle(Pens.Black, rCellule.X, rCellule.Y, rCellule.Width, rCellule.Height)
+                x += rCellule.Width
+            Next
+            y += iHauteur
+            If iRow >= 0 Then iLigne += 1
+            iRow = iLigne
+        Loop While iLigne < oGrille.Rows.Count And y + iHauteur <= e.MarginBounds.Bottom
+
+        e.HasMorePages = iLigne < oGrille.Rows.Count
+        If Not e.HasMorePages Then iLigne = 0
+    End Sub
 
 End Module

@@ -133,7 +133,7 @@ Public Class PrintReport
             End
         End If
 
-        ButtonPrinter.BackgroundImage = Image.FromFile(FormMenuGENE.sGlobalDirectoryPathImage & "\" & pstrResultat)
+        ButtonPrinter.BackgroundImage = Image.FromFile((FormMenuGENE.sGlobalDirectoryPathImage & "\" & pstrResultat).Replace("\"c, IO.Path.DirectorySeparatorChar))
         ButtonPrinter.BackgroundImageLayout = ImageLayout.Stretch
         ButtonPrinter.Width = 120
         ButtonPrinter.Height = 120
