@@ -145,7 +145,7 @@ Module ModuleGestionCoureurs
             End If
         Next
 
-        writer = XmlWriter.Create(FormMenuGENE.sGlobalDirectoryPathDATA & " \LstClubs.xml", settings)
+        writer = XmlWriter.Create(FormMenuGENE.sGlobalDirectoryPathDATA & "\LstClubs.xml", settings)
         writer.WriteStartDocument()   '<?xml version="1.0" encoding="utf-8"
         writer.WriteStartElement("CLUBS") ' Nom de la Racine
 

@@ -108,9 +108,9 @@ Module Module_MenuGENE
                     ' -----------------------------------------------------------
                     For Each dictionaryCategory In FormMenuGENE.dictionaryCategories2
                         ' Split("_")(2) is the third underscore-separated part of the checkbox
-                        ' name. Only categories whose value has no underscore and equals that part
-                        ' are read, so each box reads its own category sheets.
-                        If dictionaryCategory.Value.IndexOf("_") = -1 And dictionaryCategory.Value = oControl.Name.Split("_")(2) Then
+                        ' name. A category is read when its value equals that part, or that part
+                        ' "-" the next one (BE-G), so each box reads its own category sheets.
+                        If dictionaryCategory.Value.IndexOf("_") = -1 And dictionaryCategory.Value = oControl.Name.Split("_")(2) Or dictionaryCategory.Value = oControl.Name.Split("_")(2) & "-" & oControl.Name.Split("_")(3) Then
 
                             ' The sheet name and the XML element under COUREURS both use the
                             ' category key, so they must match.
@@ -237,7 +237,7 @@ Module Module_MenuGENE
                                             oXmlNode.Attributes("Classement").Value = oWorksheet.Range("T" & r).Value
                                         End If
 
-                                    ElseIf oControl.Name.Contains("_ROUTE") Then
+                                    ElseIf oControl.Name.EndsWith("_ROUTE") Then
                                         oXmlNode.Attributes("Serie").Value = oWorksheet.Range("V" & r).Value
 
                                         ' Serie and Point are copied whether or not the ranking is
@@ -342,7 +342,7 @@ Module Module_MenuGENE
                                                                                   Format(CInt((sTexteOri.Split(",")(1))), "000")
                                             oXmlNode.Attributes("Classement").Value = oWorksheet.Range("P" & r).Value
                                         End If
-                                    ElseIf oControl.Name.Contains("_ROUTE") Then
+                                    ElseIf oControl.Name.EndsWith("_ROUTE") Then
 
                                         oXmlNode.Attributes("Serie").Value = oWorksheet.Range("T" & r).Value
 
@@ -388,7 +388,7 @@ next_Coureur:
             classeur = Nothing
 
             ' Excel is released only after Quit, so no call is made on a closed application.
-            Marshal.ReleaseComObject(MyExcel)
+            If Marshal.IsComObject(MyExcel) Then Marshal.ReleaseComObject(MyExcel)
             MyExcel = Nothing
 
             ' libére la mémoire occupée par les objets Excel
