@@ -78,3 +78,89 @@ Public Module Programme
     End Function
 
 End Module
+
+''' <summary>Input files and dialog answers made by the tests.</summary>
+Public Module Donnees
+
+    Public ReadOnly EnteteCoureurs As String() = {"Dossard", "Nom", "Prénom", "Club", "Année", "Licence", "Catégorie", "Présence"}
+
+    ''' <summary>An .xls file with one sheet per key: a header row, then the rows.</summary>
+    Public Sub CreerXls(ByVal sFichier As String, ByVal dicFeuilles As Dictionary(Of String, Object()()))
+        Dim oClasseur As New NPOI.HSSF.UserModel.HSSFWorkbook()
+        For Each kvFeuille In dicFeuilles
+            Dim oFeuille = oClasseur.CreateSheet(kvFeuille.Key)
+            For r As Integer = 0 To kvFeuille.Value.Length - 1
+                Dim oLigne = oFeuille.CreateRow(r)
+                For c As Integer = 0 To kvFeuille.Value(r).Length - 1
+                    Dim oValeur As Object = kvFeuille.Value(r)(c)
+                    If TypeOf oValeur Is String Then
+                        oLigne.CreateCell(c).SetCellValue(CStr(oValeur))
+                    ElseIf oValeur IsNot Nothing Then
+                        oLigne.CreateCell(c).SetCellValue(CDbl(oValeur))
+                    End If
+                Next
+            Next
+        Next
+        Using oFlux As New IO.FileStream(sFichier, IO.FileMode.Create)
+            oClasseur.Write(oFlux)
+        End Using
+    End Sub
+
+    ''' <summary>INDATA\LstCoureurs.xls: POUSSINS and PUPILLES (present: 1, 2, 3 and 11), the other sheets empty.</summary>
+    Public Sub CreerLstCoureurs()
+        Dim dicFeuilles As New Dictionary(Of String, Object()())
+        For Each sCategorie In {"PRE-LICENCIES", "POUSSINS", "PUPILLES", "BENJAMINS", "BENJAMINS-G", "BENJAMINS-F", "MINIMES", "MINIMES-G", "MINIMES-F"}
+            dicFeuilles.Add(sCategorie, {EnteteCoureurs})
+        Next
+        dicFeuilles("POUSSINS") = {EnteteCoureurs,
+            New Object() {1, "MARTIN", "léa", "VC Nantes", 2011, "12345678901", "PO1-F", "X"},
+            New Object() {2, "DURAND", "Paul", "ES Cholet", 2010, "12345678902", "PO2", "x"},
+            New Object() {3, "PETIT", "Hugo", "VC Nantes", 2011, "12345678903", "PO1", "X"},
+            New Object() {4, "ABSENT", "Jean", "VC Nantes", 2010, "12345678904", "PO2", Nothing}}
+        dicFeuilles("PUPILLES") = {EnteteCoureurs,
+            New Object() {11, "BERNARD", "Tom", "ES Cholet", 2009, "12345678911", "PU1", "X"},
+            New Object() {12, "ROUX", "Eva", "VC Nantes", 2008, "12345678912", "PU2-F", Nothing}}
+        CreerXls(IO.Path.Combine(Dossier, "INDATA", "LstCoureurs.xls"), dicFeuilles)
+    End Sub
+
+    ''' <summary>Runs the action on the first visible form of this type, from a timer, while a modal loop shows it.</summary>
+    Public Sub Quand(ByVal sType As String, ByVal oAction As Action(Of Form))
+        Dim oTimer As New Timer With {.Interval = 50}
+        AddHandler oTimer.Tick, Sub()
+                                    Dim oForm = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = sType AndAlso f.Visible)
+                                    If oForm Is Nothing Then Return
+                                    oTimer.Stop()
+                                    oAction(oForm)
+                                End Sub
+        oTimer.Start()
+    End Sub
+
+    ''' <summary>Answers the next message box with the button of that text ("Oui", "OK", ...).</summary>
+    Public Sub Repondre(ByVal sBouton As String)
+        Quand("MessageBoxForm", Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = sBouton).PerformClick())
+    End Sub
+
+    ''' <summary>Ticks these races, validates them and imports the riders of LstCoureurs.xls, as a user does.</summary>
+    Public Function Importer(ParamArray aCourses As String()) As LogicielEcoleVelo.FormMenuGENE
+        Dim aCles As New List(Of String)
+        For Each sCourse In aCourses
+            aCles.Add("CHECKED-" & sCourse.Split("_"c)(1) & "/" & sCourse)
+            aCles.Add("True")
+        Next
+        Preparer(aCles.ToArray())
+        CreerLstCoureurs()
+        Dim oMenu = Demarrer()
+        oMenu.ButtonValEpreuves.PerformClick()
+        Quand("FormImportCoureurs", Sub(f) CType(f, LogicielEcoleVelo.FormImportCoureurs).ButtonImporter.PerformClick())
+        oMenu.ButtonImpCoureurs.PerformClick()
+        Attendre()
+        Return oMenu
+    End Function
+
+    Public Function Xml(ByVal sFichier As String) As XmlDocument
+        Dim oDocument As New XmlDocument
+        oDocument.Load(IO.Path.Combine(Dossier, "DATA", sFichier))
+        Return oDocument
+    End Function
+
+End Module
