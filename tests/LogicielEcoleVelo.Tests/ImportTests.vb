@@ -18,3 +18,81 @@ Public Class ImportTests
     End Sub
 
 End Class
+
+Public Class ImportInternetTests
+
+    Private Shared ReadOnly EnteteInternet As Object() = {"N", "Epreuve", "Prénom", "Nom", "Sexe", "Licence", "Catégorie", "Type", "Club", "", "", "Naissance"}
+
+    Private Function Ouvrir(ParamArray aLignes As Object()()) As LogicielEcoleVelo.FormMenuGENE
+        Preparer("CHECKED-ROUTE/CheckBox_ROUTE_PO_JEUX", "True")
+        CreerLstCoureurs()
+        CreerXls(IO.Path.Combine(Dossier, "INDATA", "LstInternet.xls"), New Dictionary(Of String, Object()()) From {{"Feuil1", {EnteteInternet}.Concat(aLignes).ToArray()}})
+        Dim oMenu = Demarrer()
+        oMenu.ButtonValEpreuves.PerformClick()
+        Return oMenu
+    End Function
+
+    <Fact>
+    Public Sub LImportInternetMarqueLesEngagesPresentsPuisImporte()
+        Dim oMenu = Ouvrir(New Object() {1, "E", "Jean", "ABSENT", "H", "12345678904", "Poussin", "", "VC Nantes", "", "", "01/02/2010"})
+        Quand("FormImportCoureurs", Sub(f) CType(f, LogicielEcoleVelo.FormImportCoureurs).ButtonImporter.PerformClick())
+        oMenu.ButtonImpEngInternet.PerformClick()
+        Attendre()
+
+        Assert.Equal("X", Presence("POUSSINS", 4))
+        Assert.Equal(4, Xml("LstClubs.xml").SelectNodes("/CLUBS/Club/@PO").Cast(Of XmlNode).Sum(Function(n) CInt(n.Value)))
+        Assert.Equal("", Presence("PUPILLES", 12))
+        Assert.NotNull(Xml("LstCoureurs.xml").SelectSingleNode("/COUREURS/POUSSINS/Coureur[@Dossard='4']"))
+        Assert.False(oMenu.ButtonImpEngInternet.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub UneLicenceInconnueBloqueLImport()
+        Dim oMenu = Ouvrir(New Object() {1, "E", "Zoé", "INCONNUE", "D", "99999999999", "Poussin", "", "VC Nantes", "", "", "01/02/2011"})
+        Dim oGrille As DataGridView = Nothing
+        Dim bImporter As Boolean = True
+        Quand("FormImportCoureurs", Sub(f)
+                                        Dim oImport = CType(f, LogicielEcoleVelo.FormImportCoureurs)
+                                        bImporter = oImport.ButtonImporter.Enabled
+                                        oGrille = oImport.Controls.Find("DataGridViewPO", True).Cast(Of DataGridView)().First()
+                                        f.Close()
+                                    End Sub)
+        oMenu.ButtonImpEngInternet.PerformClick()
+
+        Assert.False(bImporter)
+        Assert.Equal(0, CInt(oGrille.Rows(0).Cells("Dossard").Value))
+        Assert.Equal("PO1-F", oGrille.Rows(0).Cells(6).Value)
+        Assert.True(oMenu.ButtonImpEngInternet.Enabled)
+    End Sub
+
+End Class
+
+Public Class AjoutSuppressionTests
+
+    <Fact>
+    Public Sub AjouterPuisSupprimerUnCoureur()
+        Dim oMenu = Importer("CheckBox_ROUTE_PO_JEUX")
+        oMenu.ButtonAddDelCoureurs.PerformClick()
+        Attendre()
+        Dim oForm = Application.OpenForms.OfType(Of LogicielEcoleVelo.FormAddDelCoureurs)().First()
+        oForm.ComboBoxCategories.SelectedItem = "POUSSINS"
+        Attendre()
+
+        Repondre("OK")
+        Cliquer(oForm.DataGridViewADD, Ligne(oForm.DataGridViewADD, 4))
+        Assert.NotNull(Xml("LstCoureurs.xml").SelectSingleNode("/COUREURS/POUSSINS/Coureur[@Dossard='4']"))
+        Assert.NotNull(Xml("ROUTE_PO_JEUX.xml").SelectSingleNode("/COUREURS/POUSSINS/Coureur[@Dossard='4'][@TTemps='']"))
+        Assert.Equal("X", Presence("POUSSINS", 4))
+        Assert.Equal(4, Xml("LstClubs.xml").SelectNodes("/CLUBS/Club/@PO").Cast(Of XmlNode).Sum(Function(n) CInt(n.Value)))
+
+        oForm.ComboBoxCategories.SelectedItem = "POUSSINS"
+        Attendre()
+        Repondre("OK")
+        Cliquer(oForm.DataGridViewDEL, Ligne(oForm.DataGridViewDEL, 2))
+        Assert.Null(Xml("LstCoureurs.xml").SelectSingleNode("/COUREURS/POUSSINS/Coureur[@Dossard='2']"))
+        Assert.Null(Xml("ROUTE_PO_JEUX.xml").SelectSingleNode("/COUREURS/POUSSINS/Coureur[@Dossard='2']"))
+        Assert.Equal("", Presence("POUSSINS", 2))
+        Assert.Null(Xml("LstClubs.xml").SelectSingleNode("/CLUBS/Club[@Name='ES CHOLET']"))
+    End Sub
+
+End Class

@@ -164,3 +164,27 @@ Public Module Donnees
     End Function
 
 End Module
+
+Public Module Actions
+
+    ''' <summary>Raises a grid's CellClick on that row, as a click on one of its cells does.</summary>
+    Public Sub Cliquer(ByVal oGrille As DataGridView, ByVal iLigne As Integer, Optional ByVal iColonne As Integer = 0)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(oGrille, {New DataGridViewCellEventArgs(iColonne, iLigne)})
+    End Sub
+
+    Public Function Ligne(ByVal oGrille As DataGridView, ByVal oDossard As Object) As Integer
+        Return oGrille.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = CStr(oDossard)).Index
+    End Function
+
+    ''' <summary>The Présence cell of a rider in INDATA\LstCoureurs.xls.</summary>
+    Public Function Presence(ByVal sFeuille As String, ByVal iDossard As Integer) As String
+        Using oFlux As New IO.FileStream(IO.Path.Combine(Dossier, "INDATA", "LstCoureurs.xls"), IO.FileMode.Open, IO.FileAccess.Read)
+            Dim oFeuille = New NPOI.HSSF.UserModel.HSSFWorkbook(oFlux).GetSheet(sFeuille)
+            For r As Integer = 1 To oFeuille.LastRowNum
+                If oFeuille.GetRow(r).GetCell(0).NumericCellValue = iDossard Then Return If(oFeuille.GetRow(r).GetCell(7)?.ToString, "")
+            Next
+        End Using
+        Return Nothing
+    End Function
+
+End Module
