@@ -188,3 +188,32 @@ Public Module Actions
     End Function
 
 End Module
+
+Public Module Saisies
+
+    ''' <summary>Each time a form of this type is shown (modal, one after the other), runs the next action on it.</summary>
+    Public Sub AChaqueFois(ByVal sType As String, ParamArray aActions As Action(Of Form)())
+        Dim iSuivante As Integer = 0
+        Dim oFaite As Form = Nothing
+        Dim oTimer As New Timer With {.Interval = 50}
+        AddHandler oTimer.Tick, Sub()
+                                    Dim oForm = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = sType AndAlso f.Visible)
+                                    If oForm Is Nothing Then oFaite = Nothing : Return
+                                    If oForm Is oFaite Then Return
+                                    oFaite = oForm
+                                    aActions(iSuivante)(oForm)
+                                    If Not oForm.Visible Then oFaite = Nothing
+                                    iSuivante += 1
+                                    If iSuivante = aActions.Length Then oTimer.Stop()
+                                End Sub
+        oTimer.Start()
+    End Sub
+
+    ''' <summary>Clicks a ticked race of the grid after import, which opens its sheet; returns the sheet.</summary>
+    Public Function OuvrirCourse(Of T As Form)(ByVal oCase As CheckBox) As T
+        oCase.Checked = False
+        Attendre()
+        Return Application.OpenForms.OfType(Of T)().Last()
+    End Function
+
+End Module
