@@ -140,12 +140,16 @@ Public Module Donnees
         Quand("MessageBoxForm", Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = sBouton).PerformClick())
     End Sub
 
-    ''' <summary>Ticks these races, validates them and imports the riders of LstCoureurs.xls, as a user does.</summary>
+    ''' <summary>Ticks these races ("SECTION/Key=value" sets an INI key), validates them and imports the riders of LstCoureurs.xls, as a user does.</summary>
     Public Function Importer(ParamArray aCourses As String()) As LogicielEcoleVelo.FormMenuGENE
         Dim aCles As New List(Of String)
         For Each sCourse In aCourses
-            aCles.Add("CHECKED-" & sCourse.Split("_"c)(1) & "/" & sCourse)
-            aCles.Add("True")
+            If sCourse.Contains("=") Then
+                aCles.AddRange(sCourse.Split("="c))
+            Else
+                aCles.Add("CHECKED-" & sCourse.Split("_"c)(1) & "/" & sCourse)
+                aCles.Add("True")
+            End If
         Next
         Preparer(aCles.ToArray())
         CreerLstCoureurs()
