@@ -136,8 +136,8 @@ Public Module Donnees
     End Sub
 
     ''' <summary>Answers the next message box with the button of that text ("Oui", "OK", ...).</summary>
-    Public Sub Repondre(ByVal sBouton As String)
-        Quand("MessageBoxForm", Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = sBouton).PerformClick())
+    Public Sub Repondre(ParamArray aBoutons As String())
+        Quand("MessageBoxForm", Sub(f) f.Controls.OfType(Of Button)().First(Function(b) aBoutons.Contains(b.Text.Replace("&", ""))).PerformClick())
     End Sub
 
     ''' <summary>Ticks these races ("SECTION/Key=value" sets an INI key), validates them and imports the riders of LstCoureurs.xls, as a user does.</summary>
