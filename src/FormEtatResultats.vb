@@ -65,9 +65,10 @@ Public Class FormEtatResultats
         DataGridViewReport.AutoResizeColumns()
         Cursor.Current = Cursors.Default
 
+        ' Mode PRINT : apercu direct, puis fermeture une fois le chargement fini
         If locMode = "PRINT" Then
             ApercuImpression(PrintDocument1)
-            Me.Close()
+            BeginInvoke(New MethodInvoker(AddressOf Close))
         End If
     End Sub
 
