@@ -246,7 +246,7 @@ Public Class FormCoursePoint
 
             ' Places follow the sorted order of the Point column, so the lowest point value gets
             ' place 1.
-            DataGridViewCourse.Sort(DataGridViewCourse.Columns("Point"), System.ComponentModel.ListSortDirection.Ascending)
+            DataGridViewCourse.Sort(Comparer(Of Object).Create(Function(a, b) Val(CStr(a.Cells(5).Value)).CompareTo(Val(CStr(b.Cells(5).Value)))))
 
             For iCount = 0 To DataGridViewCourse.RowCount - 1
                 ' Rows with an empty Point value count as absent. They get an empty place and do

@@ -194,7 +194,7 @@ Public Class PrintClassementClub
         printPreview.ShowDialog()
 
         ' Sur l'action close du form
-        Me.Close()
+        BeginInvoke(New MethodInvoker(AddressOf Close))          ' Mono : Close pendant Load est sans effet
     End Sub
 
     ''' <summary>

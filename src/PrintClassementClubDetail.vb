@@ -58,7 +58,7 @@ Public Class PrintClassementClubDetail
             ' create header table
             dgv = ModuleClassementClub.Clone(Me.DataGridViewReportHeader, True)
             dgv.Top = iPosY
-            dgv.Name = Me.DataGridViewReportHeader.Name & xmlNodeClub.Attributes.Item("Name").Value         ' Save the original name in the valued grid view
+            dgv.Name = Me.DataGridViewReportHeader.Name & xmlNodeClub.Attributes.ItemOf("Name").Value         ' Save the original name in the valued grid view
             dgv.Visible = True
             ' Start of this club's block height: header, then course rows, referee row and total
             ' row are added below.
@@ -70,7 +70,7 @@ Public Class PrintClassementClubDetail
             ' create la table ligne
             dgv = ModuleClassementClub.Clone(Me.DataGridViewReportLigne, True)
             dgv.Top = iPosY
-            dgv.Name = Me.DataGridViewReportLigne.Name & xmlNodeClub.Attributes.Item("Name").Value         ' Save the original name in the valued grid view
+            dgv.Name = Me.DataGridViewReportLigne.Name & xmlNodeClub.Attributes.ItemOf("Name").Value         ' Save the original name in the valued grid view
             dgv.ColumnHeadersVisible = False
             dgv.Visible = True
             Dim iRowCpt As Integer = 0
@@ -79,19 +79,19 @@ Public Class PrintClassementClubDetail
 
             For Each xmlNodeData As Xml.XmlNode In xmlNodeClub.ChildNodes
                 Dim strPoussin As String, strPupille1 As String, strPupille2 As String, strBenjamin1 As String, strBenjamin2 As String, strMinime As String, strPtsProvisoire As String, strPtsRetenue As String
-                If xmlNodeData.Attributes.Item("PtsPO") Is Nothing Then strPoussin = "N/A" Else strPoussin = xmlNodeData.Attributes.Item("PtsPO").Value
-                If xmlNodeData.Attributes.Item("PtsPU1") Is Nothing Then strPupille1 = "N/A" Else strPupille1 = xmlNodeData.Attributes.Item("PtsPU1").Value
-                If xmlNodeData.Attributes.Item("PtsPU2") Is Nothing Then strPupille2 = "N/A" Else strPupille2 = xmlNodeData.Attributes.Item("PtsPU2").Value
-                If xmlNodeData.Attributes.Item("PtsBE1") Is Nothing Then strBenjamin1 = "N/A" Else strBenjamin1 = xmlNodeData.Attributes.Item("PtsBE1").Value
-                If xmlNodeData.Attributes.Item("PtsBE2") Is Nothing Then strBenjamin2 = "N/A" Else strBenjamin2 = xmlNodeData.Attributes.Item("PtsBE2").Value
-                If xmlNodeData.Attributes.Item("PtsMI") Is Nothing Then strMinime = "N/A" Else strMinime = xmlNodeData.Attributes.Item("PtsMI").Value
+                If xmlNodeData.Attributes.ItemOf("PtsPO") Is Nothing Then strPoussin = "N/A" Else strPoussin = xmlNodeData.Attributes.ItemOf("PtsPO").Value
+                If xmlNodeData.Attributes.ItemOf("PtsPU1") Is Nothing Then strPupille1 = "N/A" Else strPupille1 = xmlNodeData.Attributes.ItemOf("PtsPU1").Value
+                If xmlNodeData.Attributes.ItemOf("PtsPU2") Is Nothing Then strPupille2 = "N/A" Else strPupille2 = xmlNodeData.Attributes.ItemOf("PtsPU2").Value
+                If xmlNodeData.Attributes.ItemOf("PtsBE1") Is Nothing Then strBenjamin1 = "N/A" Else strBenjamin1 = xmlNodeData.Attributes.ItemOf("PtsBE1").Value
+                If xmlNodeData.Attributes.ItemOf("PtsBE2") Is Nothing Then strBenjamin2 = "N/A" Else strBenjamin2 = xmlNodeData.Attributes.ItemOf("PtsBE2").Value
+                If xmlNodeData.Attributes.ItemOf("PtsMI") Is Nothing Then strMinime = "N/A" Else strMinime = xmlNodeData.Attributes.ItemOf("PtsMI").Value
                 ' In a single-line If, the statement after the colon belongs to the Else branch,
                 ' so only rows that carry the attribute are added. Each partial sum is rounded to
                 ' Integer, so 2.5 becomes 2.
-                If xmlNodeData.Attributes.Item("PtsProvisoire") Is Nothing Then strPtsProvisoire = "" Else strPtsProvisoire = xmlNodeData.Attributes.Item("PtsProvisoire").Value : iRowCpt = CType(iRowCpt + CDbl(strPtsProvisoire), Integer)
-                If xmlNodeData.Attributes.Item("PtsRetenu") Is Nothing Then strPtsRetenue = "" Else strPtsRetenue = xmlNodeData.Attributes.Item("PtsRetenu").Value : iRowTot = CType(iRowTot + CDbl(strPtsRetenue), Integer)
+                If xmlNodeData.Attributes.ItemOf("PtsProvisoire") Is Nothing Then strPtsProvisoire = "" Else strPtsProvisoire = xmlNodeData.Attributes.ItemOf("PtsProvisoire").Value : iRowCpt = CType(iRowCpt + CDbl(strPtsProvisoire), Integer)
+                If xmlNodeData.Attributes.ItemOf("PtsRetenu") Is Nothing Then strPtsRetenue = "" Else strPtsRetenue = xmlNodeData.Attributes.ItemOf("PtsRetenu").Value : iRowTot = CType(iRowTot + CDbl(strPtsRetenue), Integer)
 
-                dgv.Rows.Add(xmlNodeData.Attributes.Item("Name").Value, strPoussin, strPupille1, strPupille2, strBenjamin1, strBenjamin2, strMinime, strPtsProvisoire, strPtsRetenue)
+                dgv.Rows.Add(xmlNodeData.Attributes.ItemOf("Name").Value, strPoussin, strPupille1, strPupille2, strBenjamin1, strBenjamin2, strMinime, strPtsProvisoire, strPtsRetenue)
                 iTotalHeight = CType(iTotalHeight + dgv.RowTemplate.Height, Integer)
             Next
 
@@ -105,17 +105,17 @@ Public Class PrintClassementClubDetail
             If FormMenuGENE.bArbitrage Then
                 dgv = ModuleClassementClub.Clone(Me.DataGridViewReportArbitre, True)
                 dgv.Top = iPosY
-                dgv.Name = Me.DataGridViewReportArbitre.Name & xmlNodeClub.Attributes.Item("Name").Value         ' Save the original name in the valued grid view
+                dgv.Name = Me.DataGridViewReportArbitre.Name & xmlNodeClub.Attributes.ItemOf("Name").Value         ' Save the original name in the valued grid view
                 dgv.ColumnHeadersVisible = False
                 dgv.Visible = True
                 ' When arbitrage is on, every Club node must have a PointArbitre attribute. An
                 ' empty value counts as 0 in the totals, while the raw value is still shown in the
                 ' points column.
-                Dim strArbitre As String = xmlNodeClub.Attributes.Item("PointArbitre").Value
+                Dim strArbitre As String = xmlNodeClub.Attributes.ItemOf("PointArbitre").Value
                 If strArbitre = "" Then strArbitre = CStr(0)
                 iRowCpt = CType(iRowCpt + CDbl(strArbitre), Integer)
                 iRowTot = CType(iRowTot + CDbl(strArbitre), Integer)
-                dgv.Rows.Add("ARBITRE", xmlNodeClub.Attributes.Item("PointArbitre").Value, strArbitre, strArbitre)
+                dgv.Rows.Add("ARBITRE", xmlNodeClub.Attributes.ItemOf("PointArbitre").Value, strArbitre, strArbitre)
                 dgv.Height = dgv.RowTemplate.Height
                 iIntermediaire = CType(iIntermediaire + dgv.Height, Integer)
                 Me.Controls.Add(dgv)
@@ -126,11 +126,11 @@ Public Class PrintClassementClubDetail
             dgv = ModuleClassementClub.Clone(Me.DataGridViewReportClub, True)
             dgv.ColumnHeadersVisible = False
             dgv.Top = iPosY
-            dgv.Name = Me.DataGridViewReportClub.Name & xmlNodeClub.Attributes.Item("Name").Value         ' Save the original name in the valued grid view
+            dgv.Name = Me.DataGridViewReportClub.Name & xmlNodeClub.Attributes.ItemOf("Name").Value         ' Save the original name in the valued grid view
             dgv.Visible = True
             ' The totals include the referee points when arbitrage is on, because they were added
             ' to iRowCpt and iRowTot above.
-            dgv.Rows.Add(xmlNodeClub.Attributes.Item("Name").Value, "TOTAL", iRowCpt, iRowTot)
+            dgv.Rows.Add(xmlNodeClub.Attributes.ItemOf("Name").Value, "TOTAL", iRowCpt, iRowTot)
             dgv.Height = dgv.RowTemplate.Height
             iIntermediaire = CType(iIntermediaire + dgv.Height, Integer)
             Me.Controls.Add(dgv)
@@ -154,7 +154,7 @@ Public Class PrintClassementClubDetail
         PrintPreview.ShowDialog()
 
         ' The form only exists to build the report, so it closes once the preview is dismissed.
-        Me.Close()
+        BeginInvoke(New MethodInvoker(AddressOf Close))          ' Mono : Close pendant Load est sans effet
 
     End Sub
 

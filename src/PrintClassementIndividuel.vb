@@ -359,25 +359,25 @@ Public Class PrintClassementIndividuel
             ' A rider with no general rank gets 999 and sorts after every ranked rider. The rank
             ' is stored as an Integer, so the sort is numeric: 2 comes before 10. A non-numeric
             ' rank makes CInt throw InvalidCastException.
-            If String.IsNullOrEmpty(objectXMLNODE_COUREUR.Attributes.Item("Classement").Value) = True Then
+            If String.IsNullOrEmpty(objectXMLNODE_COUREUR.Attributes.ItemOf("Classement").Value) = True Then
                 ' Nom is kept as written. Prenom gets an upper-case first letter and a lower-case
                 ' rest: "ABC" and "dEF" give "ABC Def". An empty Prenom leaves a trailing space
                 ' after Nom.
                 DataGridViewReport.Rows.Add(CInt("999"), _
-                objectXMLNODE_COUREUR.Attributes.Item("Dossard").Value, _
-                objectXMLNODE_COUREUR.Attributes.Item("Nom").Value & " " & Microsoft.VisualBasic.Left(objectXMLNODE_COUREUR.Attributes.Item("Prenom").Value, 1).ToUpper & Microsoft.VisualBasic.Mid(objectXMLNODE_COUREUR.Attributes.Item("Prenom").Value, 2).ToLower, _
-            FormatLicence(objectXMLNODE_COUREUR.Attributes.Item("Licence").Value), _
-                objectXMLNODE_COUREUR.Attributes.Item("Club").Value, _
-                objectXMLNODE_COUREUR.Attributes.Item("Categorie").Value, _
-                                objectXMLNODE_COUREUR.Attributes.Item("Point").Value)
+                objectXMLNODE_COUREUR.Attributes.ItemOf("Dossard").Value, _
+                objectXMLNODE_COUREUR.Attributes.ItemOf("Nom").Value & " " & Microsoft.VisualBasic.Left(objectXMLNODE_COUREUR.Attributes.ItemOf("Prenom").Value, 1).ToUpper & Microsoft.VisualBasic.Mid(objectXMLNODE_COUREUR.Attributes.ItemOf("Prenom").Value, 2).ToLower, _
+            FormatLicence(objectXMLNODE_COUREUR.Attributes.ItemOf("Licence").Value), _
+                objectXMLNODE_COUREUR.Attributes.ItemOf("Club").Value, _
+                objectXMLNODE_COUREUR.Attributes.ItemOf("Categorie").Value, _
+                                objectXMLNODE_COUREUR.Attributes.ItemOf("Point").Value)
             Else
-                DataGridViewReport.Rows.Add(CInt(objectXMLNODE_COUREUR.Attributes.Item("Classement").Value), _
-                objectXMLNODE_COUREUR.Attributes.Item("Dossard").Value, _
-                objectXMLNODE_COUREUR.Attributes.Item("Nom").Value & " " & Microsoft.VisualBasic.Left(objectXMLNODE_COUREUR.Attributes.Item("Prenom").Value, 1).ToUpper & Microsoft.VisualBasic.Mid(objectXMLNODE_COUREUR.Attributes.Item("Prenom").Value, 2).ToLower, _
-                FormatLicence(objectXMLNODE_COUREUR.Attributes.Item("Licence").Value), _
-                objectXMLNODE_COUREUR.Attributes.Item("Club").Value, _
-                objectXMLNODE_COUREUR.Attributes.Item("Categorie").Value, _
-                objectXMLNODE_COUREUR.Attributes.Item("Point").Value)
+                DataGridViewReport.Rows.Add(CInt(objectXMLNODE_COUREUR.Attributes.ItemOf("Classement").Value), _
+                objectXMLNODE_COUREUR.Attributes.ItemOf("Dossard").Value, _
+                objectXMLNODE_COUREUR.Attributes.ItemOf("Nom").Value & " " & Microsoft.VisualBasic.Left(objectXMLNODE_COUREUR.Attributes.ItemOf("Prenom").Value, 1).ToUpper & Microsoft.VisualBasic.Mid(objectXMLNODE_COUREUR.Attributes.ItemOf("Prenom").Value, 2).ToLower, _
+                FormatLicence(objectXMLNODE_COUREUR.Attributes.ItemOf("Licence").Value), _
+                objectXMLNODE_COUREUR.Attributes.ItemOf("Club").Value, _
+                objectXMLNODE_COUREUR.Attributes.ItemOf("Categorie").Value, _
+                objectXMLNODE_COUREUR.Attributes.ItemOf("Point").Value)
             End If
         Next
 
@@ -395,79 +395,79 @@ Public Class PrintClassementIndividuel
                 Select Case CategeForm
                     Case "JEUX"
 
-                        rowobjet.Cells(CategeForm & "_Temps").value = objectXMLNODE_CLASSEMENT.Attributes.Item("Temps").Value
-                        rowobjet.Cells(CategeForm & "_P5s").value = objectXMLNODE_CLASSEMENT.Attributes.Item("P5s").Value
-                        rowobjet.Cells(CategeForm & "_P10s").value = objectXMLNODE_CLASSEMENT.Attributes.Item("P10s").Value
-                        rowobjet.Cells(CategeForm & "_P30s").value = objectXMLNODE_CLASSEMENT.Attributes.Item("P30s").Value
-                        rowobjet.Cells(CategeForm & "_TTemps").value = objectXMLNODE_CLASSEMENT.Attributes.Item("TTemps").Value
-                        If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.Item("Classement").Value) = True Then
+                        rowobjet.Cells(CategeForm & "_Temps").value = objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Temps").Value
+                        rowobjet.Cells(CategeForm & "_P5s").value = objectXMLNODE_CLASSEMENT.Attributes.ItemOf("P5s").Value
+                        rowobjet.Cells(CategeForm & "_P10s").value = objectXMLNODE_CLASSEMENT.Attributes.ItemOf("P10s").Value
+                        rowobjet.Cells(CategeForm & "_P30s").value = objectXMLNODE_CLASSEMENT.Attributes.ItemOf("P30s").Value
+                        rowobjet.Cells(CategeForm & "_TTemps").value = objectXMLNODE_CLASSEMENT.Attributes.ItemOf("TTemps").Value
+                        If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value) = True Then
                             ' A missing event rank gets 999, the same convention as the general
                             ' rank.
                             rowobjet.Cells(CategeForm & "_Classement").value = CInt("999")
                         Else
-                            rowobjet.Cells(CategeForm & "_Classement").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.Item("Classement").Value)
+                            rowobjet.Cells(CategeForm & "_Classement").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value)
                         End If
                     Case "QCM"
 
-                        rowobjet.Cells(CategeForm & "_Erreur").value = objectXMLNODE_CLASSEMENT.Attributes.Item("Erreur").Value
-                        If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.Item("Point").Value) = True Then
+                        rowobjet.Cells(CategeForm & "_Erreur").value = objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Erreur").Value
+                        If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Point").Value) = True Then
                             ' An empty QCM Point shows as 999, like an empty rank.
                             rowobjet.Cells(CategeForm & "_Point").value = CInt("999")
                         Else
-                            rowobjet.Cells(CategeForm & "_Point").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.Item("Point").Value)
+                            rowobjet.Cells(CategeForm & "_Point").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Point").Value)
                         End If
                     Case "MECA"
 
-                        rowobjet.Cells(CategeForm & "_Temps").value = objectXMLNODE_CLASSEMENT.Attributes.Item("Temps").Value
-                        rowobjet.Cells(CategeForm & "_P15sBMP").value = objectXMLNODE_CLASSEMENT.Attributes.Item("P15sBMP").Value
-                        rowobjet.Cells(CategeForm & "_P15sBMS").value = objectXMLNODE_CLASSEMENT.Attributes.Item("P15sBMS").Value
-                        rowobjet.Cells(CategeForm & "_P15sRNS").value = objectXMLNODE_CLASSEMENT.Attributes.Item("P15sRNS").Value
-                        rowobjet.Cells(CategeForm & "_P15sRMMS").value = objectXMLNODE_CLASSEMENT.Attributes.Item("P15sRMMS").Value
-                        rowobjet.Cells(CategeForm & "_P60sRNM").value = objectXMLNODE_CLASSEMENT.Attributes.Item("P60sRNM").Value
-                        rowobjet.Cells(CategeForm & "_TTemps").value = objectXMLNODE_CLASSEMENT.Attributes.Item("TTemps").Value
-                        If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.Item("Classement").Value) = True Then
+                        rowobjet.Cells(CategeForm & "_Temps").value = objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Temps").Value
+                        rowobjet.Cells(CategeForm & "_P15sBMP").value = objectXMLNODE_CLASSEMENT.Attributes.ItemOf("P15sBMP").Value
+                        rowobjet.Cells(CategeForm & "_P15sBMS").value = objectXMLNODE_CLASSEMENT.Attributes.ItemOf("P15sBMS").Value
+                        rowobjet.Cells(CategeForm & "_P15sRNS").value = objectXMLNODE_CLASSEMENT.Attributes.ItemOf("P15sRNS").Value
+                        rowobjet.Cells(CategeForm & "_P15sRMMS").value = objectXMLNODE_CLASSEMENT.Attributes.ItemOf("P15sRMMS").Value
+                        rowobjet.Cells(CategeForm & "_P60sRNM").value = objectXMLNODE_CLASSEMENT.Attributes.ItemOf("P60sRNM").Value
+                        rowobjet.Cells(CategeForm & "_TTemps").value = objectXMLNODE_CLASSEMENT.Attributes.ItemOf("TTemps").Value
+                        If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value) = True Then
                             rowobjet.Cells(CategeForm & "_Classement").value = CInt("999")
                         Else
-                            rowobjet.Cells(CategeForm & "_Classement").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.Item("Classement").Value)
+                            rowobjet.Cells(CategeForm & "_Classement").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value)
                         End If
                     Case "CYCLO_T"
 
-                        rowobjet.Cells(CategeForm & "_Temps").value = objectXMLNODE_CLASSEMENT.Attributes.Item("Temps").Value
-                        If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.Item("Classement").Value) = True Then
+                        rowobjet.Cells(CategeForm & "_Temps").value = objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Temps").Value
+                        If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value) = True Then
                             rowobjet.Cells(CategeForm & "_Classement").value = CInt("999")
                         Else
-                            rowobjet.Cells(CategeForm & "_Classement").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.Item("Classement").Value)
+                            rowobjet.Cells(CategeForm & "_Classement").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value)
                         End If
                     Case "CYCLO_P", "VITESSE_P"
 
-                        If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.Item("Classement").Value) = True Then
+                        If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value) = True Then
                             rowobjet.Cells(CategeForm & "_Classement").value = CInt("999")
                         Else
-                            rowobjet.Cells(CategeForm & "_Classement").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.Item("Classement").Value)
+                            rowobjet.Cells(CategeForm & "_Classement").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value)
                         End If
                     Case "VITESSE_T", "VITESSE"
 
-                        rowobjet.Cells(CategeForm & "_Temps").value = objectXMLNODE_CLASSEMENT.Attributes.Item("Temps").Value
+                        rowobjet.Cells(CategeForm & "_Temps").value = objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Temps").Value
 
-                        If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.Item("Classement").Value) = True Then
+                        If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value) = True Then
                             rowobjet.Cells(CategeForm & "_Classement").value = CInt("999")
                         Else
-                            rowobjet.Cells(CategeForm & "_Classement").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.Item("Classement").Value)
+                            rowobjet.Cells(CategeForm & "_Classement").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value)
                         End If
                     Case "ROUTE", "POINTS", "SCRATCH", "ELIMINATION"
 
-                        rowobjet.Cells(CategeForm & "_Serie").value = objectXMLNODE_CLASSEMENT.Attributes.Item("Serie").Value
-                        If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.Item("Classement").Value) = True Then
+                        rowobjet.Cells(CategeForm & "_Serie").value = objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Serie").Value
+                        If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value) = True Then
                             ' For these races an empty rank stays blank, while an empty Point
                             ' below becomes 999.
                             rowobjet.Cells(CategeForm & "_Classement").value = ""
                         Else
-                            rowobjet.Cells(CategeForm & "_Classement").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.Item("Classement").Value)
+                            rowobjet.Cells(CategeForm & "_Classement").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value)
                         End If
-                        If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.Item("Point").Value) = True Then
+                        If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Point").Value) = True Then
                             rowobjet.Cells(CategeForm & "_Point").value = CInt("999")
                         Else
-                            rowobjet.Cells(CategeForm & "_Point").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.Item("Point").Value)
+                            rowobjet.Cells(CategeForm & "_Point").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Point").Value)
                         End If
                     Case Else
                 End Select
@@ -722,7 +722,7 @@ Public Class PrintClassementIndividuel
         PrintPreviewDialog1.PrintPreviewControl.Zoom = 1
         PrintPreviewDialog1.ShowDialog()
         ' Closing here runs FormClosing, which re-enables the main menu.
-        Me.Close()
+        BeginInvoke(New MethodInvoker(AddressOf Close))          ' Mono : Close pendant Load est sans effet
 
     End Sub
 

@@ -85,13 +85,13 @@ Public Class PrintCourse
                         FormSelectSerie.RadioButtonSerieB.Visible = True
                     Case "C"
                         iSerieCCount = iSerieCCount + 1
-                        FormSelectSerie.RadioButtonSerieB.Visible = True
+                        FormSelectSerie.RadioButtonSerieC.Visible = True
                     Case "D"
                         iSerieDCount = iSerieDCount + 1
-                        FormSelectSerie.RadioButtonSerieB.Visible = True
+                        FormSelectSerie.RadioButtonSerieD.Visible = True
                     Case "E"
                         iSerieECount = iSerieECount + 1
-                        FormSelectSerie.RadioButtonSerieB.Visible = True
+                        FormSelectSerie.RadioButtonSerieE.Visible = True
                 End Select
             Next
             ' iCodeSerie is the highest series letter present: riders in A and C give 3. It stays
@@ -124,7 +124,7 @@ Public Class PrintCourse
                     Case "Serie D"
                         sSerie = "D"
                     Case "Serie E"
-                        sSerie = "A"
+                        sSerie = "E"
                 End Select
             Else
                 sSerie = "A"
@@ -488,7 +488,7 @@ Public Class PrintCourse
         'Open print preview dialog box
         printPV.ShowDialog()
         ' Closing raises FormClosing, which enables the main menu again.
-        Me.Close()
+        BeginInvoke(New MethodInvoker(AddressOf Close))          ' Mono : Close pendant Load est sans effet
     End Sub
 
 #Region "Declaration"

@@ -162,7 +162,7 @@ Public Class PrintEmargement
 
         ' ShowDialog blocks until the preview is closed. Closing the form then re-enables the
         ' menu.
-        Me.Close()
+        BeginInvoke(New MethodInvoker(AddressOf Close))          ' Mono : Close pendant Load est sans effet
     End Sub
 
     Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles PrintDocument1.BeginPrint

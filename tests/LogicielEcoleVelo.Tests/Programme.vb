@@ -59,6 +59,10 @@ Public Module Programme
     End Function
 
     Public Sub Fermer()
+        For Each oTimer In Minuteries
+            oTimer.Dispose()
+        Next
+        Minuteries.Clear()
         For Each oForm As Form In Application.OpenForms.Cast(Of Form)().ToList()
             oForm.Dispose()
         Next
@@ -124,8 +128,11 @@ Public Module Donnees
     End Sub
 
     ''' <summary>Runs the action on the first visible form of this type, from a timer, while a modal loop shows it.</summary>
+    Public ReadOnly Minuteries As New List(Of Timer)
+
     Public Sub Quand(ByVal sType As String, ByVal oAction As Action(Of Form))
         Dim oTimer As New Timer With {.Interval = 50}
+        Minuteries.Add(oTimer)
         AddHandler oTimer.Tick, Sub()
                                     Dim oForm = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = sType AndAlso f.Visible)
                                     If oForm Is Nothing Then Return
@@ -200,6 +207,7 @@ Public Module Saisies
         Dim iSuivante As Integer = 0
         Dim oFaite As Form = Nothing
         Dim oTimer As New Timer With {.Interval = 50}
+        Minuteries.Add(oTimer)
         AddHandler oTimer.Tick, Sub()
                                     Dim oForm = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = sType AndAlso f.Visible)
                                     If oForm Is Nothing Then oFaite = Nothing : Return
@@ -218,6 +226,53 @@ Public Module Saisies
         oCase.Checked = False
         Attendre()
         Return Application.OpenForms.OfType(Of T)().Last()
+    End Function
+
+End Module
+
+Public Module Impressions
+
+    Private Function Controles(ByVal oParent As Control) As IEnumerable(Of Control)
+        Return oParent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(Controles(c)))
+    End Function
+
+    ''' <summary>
+    ''' Runs the action that opens a printout; when its print preview shows, reads the rows of the
+    ''' printout's grids ("cell;cell;...") and prints its document again into a preview to count
+    ''' the pages, then closes the preview.
+    ''' </summary>
+    Public Function Apercu(ByVal oOuvrir As Action, Optional ByRef iPages As Integer = 0) As String()
+        Dim aLignes As String() = Nothing
+        Dim iPagesLues As Integer = -1
+        Dim oErreur As Exception = Nothing
+        Quand("PrintPreviewDialog", Sub(f)
+                                        Try
+                                            aLignes = (From oForm In Application.OpenForms.Cast(Of Form)()
+                                                       Where Not TypeOf oForm Is LogicielEcoleVelo.FormMenuGENE AndAlso Not TypeOf oForm Is PrintPreviewDialog
+                                                       From oGrille In Controles(oForm).OfType(Of DataGridView)()
+                                                       From oLigne In oGrille.Rows.Cast(Of DataGridViewRow)()
+                                                       Select String.Join(";", oLigne.Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.Value)))).ToArray()
+                                            Dim oDocument = CType(f, PrintPreviewDialog).Document
+                                            Dim oControleur As New Drawing.Printing.PreviewPrintController()
+                                            oDocument.PrintController = oControleur
+                                            oDocument.Print()
+                                            iPagesLues = oControleur.GetPreviewPageInfo().Length
+                                        Catch ex As Exception
+                                            oErreur = ex
+                                        End Try
+                                        f.Close()
+                                    End Sub)
+        oOuvrir()
+        ' Under Mono a preview shown from a form's Load does not always hold the caller
+        Dim dFin As Date = Now.AddSeconds(20)
+        While iPagesLues = -1 AndAlso oErreur Is Nothing AndAlso Now < dFin
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Attendre()
+        If oErreur IsNot Nothing Then Throw New Exception("Aperçu : " & oErreur.Message, oErreur)
+        iPages = iPagesLues
+        Return aLignes
     End Function
 
 End Module
