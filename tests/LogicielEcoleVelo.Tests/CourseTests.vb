@@ -31,3 +31,60 @@ Public Class CourseChronoTests
     End Sub
 
 End Class
+
+Public Class CoursePointTests
+
+    <Fact>
+    Public Sub LesErreursDuQcmClassentParPointsCroissants()
+        Dim oMenu = Importer("CheckBox_ROUTE_PO_QCM")
+        Dim oCourse = OuvrirCourse(Of LogicielEcoleVelo.FormCoursePoint)(oMenu.CheckBox_ROUTE_PO_QCM)
+        Dim Saisir = Function(sErreurs As String, bDernier As Boolean) _
+            New Action(Of Form)(Sub(f)
+                                    Dim oQcm = CType(f, LogicielEcoleVelo.FormQCM)
+                                    oQcm.RichTextBox.Text = sErreurs
+                                    If bDernier Then oQcm.ButtonExit.PerformClick() Else oQcm.ButtonSuivant.PerformClick()
+                                End Sub)
+        ' 9 errors give 10 points, 2 give 3, 0 give 1
+        AChaqueFois("FormQCM", Saisir("9", False), Saisir("2", False), Saisir("0", True))
+        Cliquer(oCourse.DataGridViewCourse, 0)
+        oCourse.Close()
+
+        Dim oResultats = Xml("ROUTE_PO_QCM.xml")
+        Dim Place = Function(iDossard As Integer) oResultats.SelectSingleNode("/COUREURS/POUSSINS/Coureur[@Dossard='" & iDossard & "']/@Classement").Value
+        Assert.Equal("10", oResultats.SelectSingleNode("/COUREURS/POUSSINS/Coureur[@Dossard='1']/@Point").Value)
+        Assert.Equal({"3", "2", "1"}, {Place(1), Place(2), Place(3)})
+    End Sub
+
+End Class
+
+Public Class CoursePlaceTests
+
+    <Fact>
+    Public Sub LesSeriesPuisLArriveeDonnentPlacesEtPoints()
+        Dim oMenu = Importer("CheckBox_ROUTE_PO_ROUTE", "CheckBox_ROUTE_S_PO_ROUTE")
+        ' Series sheet: riders 1 and 3 in B, 2 stays in A
+        Dim oSeries = OuvrirCourse(Of LogicielEcoleVelo.FormCourseSerie)(oMenu.CheckBox_ROUTE_S_PO_ROUTE)
+        For Each oLigne As DataGridViewRow In oSeries.DataGridViewCourse.Rows
+            If CStr(oLigne.Cells(0).Value) <> "2" Then oLigne.Cells("Serie").Value = "B"
+        Next
+        oSeries.Close()
+        Assert.Equal("B", Xml("ROUTE_PO_ROUTE.xml").SelectSingleNode("//Coureur[@Dossard='3']/@Serie").Value)
+
+        ' Finishing order of series B: 3, then 1
+        Quand("FormSelectSerie", Sub(f)
+                                     CType(f, LogicielEcoleVelo.FormSelectSerie).RadioButtonSerieB.Checked = True
+                                 End Sub)
+        Dim oArrivee = OuvrirCourse(Of LogicielEcoleVelo.FormCoursePlace)(oMenu.CheckBox_ROUTE_PO_ROUTE)
+        oArrivee.DataGridViewCourse.Rows(0).Cells("Dossard").Value = 3
+        oArrivee.DataGridViewCourse.Rows(1).Cells("Dossard").Value = 1
+        oArrivee.Close()
+
+        Dim oRoute = Xml("ROUTE_PO_ROUTE.xml")
+        Dim Attribut = Function(iDossard As Integer, sNom As String) oRoute.SelectSingleNode("//Coureur[@Dossard='" & iDossard & "']/@" & sNom).Value
+        ' Two series: place p of series B gives 2p - 1 points
+        Assert.Equal({"1", "1"}, {Attribut(3, "Classement"), Attribut(3, "Point")})
+        Assert.Equal({"2", "3"}, {Attribut(1, "Classement"), Attribut(1, "Point")})
+        Assert.Equal("", Attribut(2, "Classement"))
+    End Sub
+
+End Class
