@@ -88,3 +88,50 @@ Public Class CoursePlaceTests
     End Sub
 
 End Class
+
+Public Class CourseMecaVitesseTests
+
+    Private Function Place(ByVal sFichier As String, ByVal iDossard As Integer) As String
+        Return Xml(sFichier).SelectSingleNode("/COUREURS/POUSSINS/Coureur[@Dossard='" & iDossard & "']/@Classement").Value
+    End Function
+
+    <Fact>
+    Public Sub LesPenalitesDeMecaniqueSAjoutentAuTemps()
+        Dim oMenu = Importer("CheckBox_ROUTE_PO_MECA")
+        Dim oCourse = OuvrirCourse(Of LogicielEcoleVelo.FormCourseChrono)(oMenu.CheckBox_ROUTE_PO_MECA)
+        ' 1 : 01:00 + 15 s = 01:15 ; 2 : 01:10 with no penalty
+        AChaqueFois("FormMECA", Sub(f)
+                                    Dim oMeca = CType(f, LogicielEcoleVelo.FormMECA)
+                                    oMeca.RichTextBoxMM.Text = "01" : oMeca.RichTextBoxSS.Text = "00" : oMeca.CheckBox15sBMP.Checked = True
+                                    oMeca.ButtonSuivant.PerformClick()
+                                End Sub,
+                                Sub(f)
+                                    Dim oMeca = CType(f, LogicielEcoleVelo.FormMECA)
+                                    oMeca.RichTextBoxMM.Text = "01" : oMeca.RichTextBoxSS.Text = "10"
+                                    oMeca.ButtonExit.PerformClick()
+                                End Sub)
+        Cliquer(oCourse.DataGridViewCourse, 0)
+        oCourse.Close()
+
+        Assert.Equal("01:15,000", Xml("ROUTE_PO_MECA.xml").SelectSingleNode("//Coureur[@Dossard='1']/@TTemps").Value)
+        Assert.Equal({"2", "1", ""}, {Place("ROUTE_PO_MECA.xml", 1), Place("ROUTE_PO_MECA.xml", 2), Place("ROUTE_PO_MECA.xml", 3)})
+    End Sub
+
+    <Fact>
+    Public Sub LaVitesseClasseSurLeTempsBrut()
+        Dim oMenu = Importer("CheckBox_ROUTE_PO_VITESSE_T")
+        Dim oCourse = OuvrirCourse(Of LogicielEcoleVelo.FormCourseChrono)(oMenu.CheckBox_ROUTE_PO_VITESSE_T)
+        Dim Saisir = Function(sSS As String, sCCC As String, bDernier As Boolean) _
+            New Action(Of Form)(Sub(f)
+                                    Dim oVitesse = CType(f, LogicielEcoleVelo.FormVitesse)
+                                    oVitesse.RichTextBoxSS.Text = sSS : oVitesse.RichTextBoxCCC.Text = sCCC
+                                    If bDernier Then oVitesse.ButtonExit.PerformClick() Else oVitesse.ButtonSuivant.PerformClick()
+                                End Sub)
+        AChaqueFois("FormVitesse", Saisir("12", "500", False), Saisir("11", "900", True))
+        Cliquer(oCourse.DataGridViewCourse, 0)
+        oCourse.Close()
+
+        Assert.Equal({"2", "1", ""}, {Place("ROUTE_PO_VITESSE_T.xml", 1), Place("ROUTE_PO_VITESSE_T.xml", 2), Place("ROUTE_PO_VITESSE_T.xml", 3)})
+    End Sub
+
+End Class
