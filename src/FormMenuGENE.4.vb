@@ -638,25 +638,16 @@ Partial Public Class FormMenuGENE
 
     Private Sub Activation_Menu_Printer()
 
-        Dim lSizeOut As Long
-        Dim sValueChar As String
-        Dim bImport As Boolean = True
-        Dim bClassClub As Boolean = False
+        ' Etat des boutons lu dans le fichier INI, car sous verrouillage tous les boutons sont desactives
+        Dim LireEnabled = Function(sKey As String) As String
+                              Dim sValueChar As String = Space(255)
+                              Dim lSizeOut As Long = GetPrivateProfileString("ENABLED", sKey, "", sValueChar, 255, sGlobalFullNameINI)
+                              Return Strings.Left(sValueChar, CInt(lSizeOut))
+                          End Function
 
-        ' Coureurs importes : validation et imports faits (lus dans le fichier INI, car sous
-        ' verrouillage tous les boutons sont desactives)
-        For Each sKey As String In {"ButtonValEpreuves", "ButtonImpCoureurs", "ButtonImpEngInternet", "ButtonClassClub", "RadioButtonEquipe"}
-            sValueChar = Space(255)
-            lSizeOut = GetPrivateProfileString("ENABLED", sKey, "", sValueChar, 255, sGlobalFullNameINI)
-            sValueChar = Strings.Left(sValueChar, CInt(lSizeOut))
-            If sKey = "ButtonClassClub" Then
-                bClassClub = (sValueChar = "False")
-            ElseIf sKey = "RadioButtonEquipe" Then
-                bClassClub = bClassClub And sValueChar = "True"
-            ElseIf sValueChar <> "False" Then
-                bImport = False
-            End If
-        Next
+        ' Coureurs importes : validation et imports faits ; classement club calcule en mode equipe
+        Dim bImport As Boolean = LireEnabled("ButtonValEpreuves") = "False" And LireEnabled("ButtonImpCoureurs") = "False" And LireEnabled("ButtonImpEngInternet") = "False"
+        Dim bClassClub As Boolean = LireEnabled("ButtonClassClub") = "False" And LireEnabled("RadioButtonEquipe") = "True"
 
         ' Fichiers de course, et nombre de categories Club par course (comme Import_Coureurs)
         dictionaryNomFicCourse.Clear()

@@ -62,7 +62,8 @@ Namespace Global.Microsoft.Office.Interop.Excel
 
         ''' <summary>Writes the file in the format of its extension (.xls/.xlt or .xlsx/.xlsm).</summary>
         Public Sub SaveAs(ByVal Filename As String)
-            Dim bXlsx As Boolean = Not System.IO.Path.GetExtension(Filename).ToLower.StartsWith(".xl") OrElse System.IO.Path.GetExtension(Filename).Length = 5
+            Dim sExtension As String = System.IO.Path.GetExtension(Filename).ToLower
+            Dim bXlsx As Boolean = sExtension <> ".xls" AndAlso sExtension <> ".xlt"
             If bXlsx <> (TypeOf Classeur Is NPOI.XSSF.UserModel.XSSFWorkbook) Then
                 Classeur = Copie(Classeur, If(bXlsx, CType(New NPOI.XSSF.UserModel.XSSFWorkbook(), IWorkbook), New NPOI.HSSF.UserModel.HSSFWorkbook()))
             End If
