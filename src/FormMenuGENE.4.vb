@@ -230,15 +230,15 @@ Partial Public Class FormMenuGENE
 
     Private Sub TextBoxDateEpreuve_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxDateEpreuve.TextChanged
         ' Each keystroke rewrites the key, so the INI always holds the current text.
-        WritePrivateProfileString("INITIALIZE", "DateEpreuve", TextBoxDateEpreuve.Text, sGlobalDirectoryPathINI & "\Logiciel-EcoleVelo.ini")
+        WritePrivateProfileString("INITIALIZE", "DateEpreuve", (TextBoxDateEpreuve.Text), sGlobalDirectoryPathINI & "\Logiciel-EcoleVelo.ini")
     End Sub
 
     Private Sub TextBoxNameEpreuve_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxNameEpreuve.TextChanged
-        WritePrivateProfileString("INITIALIZE", "NameEpreuve", TextBoxNameEpreuve.Text, sGlobalDirectoryPathINI & "\Logiciel-EcoleVelo.ini")
+        WritePrivateProfileString("INITIALIZE", "NameEpreuve", (TextBoxNameEpreuve.Text), sGlobalDirectoryPathINI & "\Logiciel-EcoleVelo.ini")
     End Sub
 
     Private Sub TextBoxLieuEpreuve_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxLieuEpreuve.TextChanged
-        WritePrivateProfileString("INITIALIZE", "LieuEpreuve", TextBoxLieuEpreuve.Text, sGlobalDirectoryPathINI & "\Logiciel-EcoleVelo.ini")
+        WritePrivateProfileString("INITIALIZE", "LieuEpreuve", (TextBoxLieuEpreuve.Text), sGlobalDirectoryPathINI & "\Logiciel-EcoleVelo.ini")
     End Sub
 
     ' ************************************************************

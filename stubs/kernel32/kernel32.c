@@ -104,18 +104,42 @@ int GetPrivateProfileStringA(const char *section, const char *key, const char *d
 {
     char *text = read_file(file);
     const char *v = def ? def : "", *ve = v + strlen(v), *ins;
-    int n;
+    int n, chars;
     if (size <= 0) { free(text); return 0; }
     if (text && section && key && find_key(text, section, key, &v, &ve, &ins) == NULL) {
         v = def ? def : "";
         ve = v + strlen(v);
     }
-    n = (int)(ve - v);
-    if (n > size - 1) n = size - 1;
+    /* Mono hands the strings over as UTF-8; the program counts characters, as Windows' ANSI
+     * function does with its one-byte characters: a UTF-8 sequence counts as one. */
+    n = 0;
+    chars = 0;
+    while (v + n < ve && chars < size - 1) {
+        int len = 1;
+        while (v + n + len < ve && ((unsigned char)v[n + len] & 0xC0) == 0x80) len++;
+        if (n + len > size - 1) break;
+        n += len;
+        chars++;
+    }
     memcpy(buffer, v, n);
     buffer[n] = '\0';
     free(text);
-    return n;
+    return chars;
+}
+
+/* Mono copies a Declare's string argument back after the call, decoding as many bytes as the
+ * string has characters: a multi-byte sequence cut at that count is turned into blanks, so the
+ * copy back decodes (the program passes the value as an expression, and drops that copy). */
+static void whole_sequences(char *s)
+{
+    size_t chars = 0, bytes = strlen(s), lead;
+    const char *c;
+    for (c = s; *c; c++)
+        if (((unsigned char)*c & 0xC0) != 0x80) chars++;
+    if (chars >= bytes || ((unsigned char)s[chars] & 0xC0) != 0x80) return;
+    for (lead = chars; lead > 0 && ((unsigned char)s[lead] & 0xC0) == 0x80; lead--)
+        ;
+    memset(s + lead, ' ', chars - lead);
 }
 
 int WritePrivateProfileStringA(const char *section, const char *key, const char *value,
@@ -130,6 +154,8 @@ int WritePrivateProfileStringA(const char *section, const char *key, const char 
     if (!f) { free(text); return 0; }
     line = find_key(text, section, key, &vs, &ve, &ins);
     if (line) {
+        /* The whole old value goes, its trailing blanks included. */
+        while (*ve == ' ' || *ve == '\t') ve++;
         fwrite(text, 1, vs - text, f);
         fputs(value ? value : "", f);
         fputs(ve, f);
@@ -145,5 +171,6 @@ int WritePrivateProfileStringA(const char *section, const char *key, const char 
     }
     fclose(f);
     free(text);
+    if (value) whole_sequences((char *)value);
     return 1;
 }

@@ -4,13 +4,20 @@ Public Class MenuTests
     Public Sub LaDateLeNomEtLeLieuSaisisSontGardes()
         Dim oMenu = Demarrer("INITIALIZE/LieuEpreuve", "")
         oMenu.TextBoxDateEpreuve.Text = "12/04/2026"
-        oMenu.TextBoxNameEpreuve.Text = "Trophee des ecoles"
-        oMenu.TextBoxLieuEpreuve.Text = "Nantes"
+        ' Typed one letter after the other: each keystroke rewrites the whole value
+        For Each c As Char In "Trophée des écoles"
+            oMenu.TextBoxNameEpreuve.Text &= c
+        Next
+        oMenu.TextBoxLieuEpreuve.Text = "Orléans été"
+        Assert.Equal("Orléans été", oMenu.TextBoxLieuEpreuve.Text)
         Assert.Equal("12/04/2026", LireIni("INITIALIZE", "DateEpreuve"))
+        Dim sIni = IO.File.ReadAllText(Ini)
+        Assert.Contains("NameEpreuve=Trophée des écoles" & vbLf, sIni)
+        Assert.Contains("LieuEpreuve=Orléans été", sIni)
 
         oMenu = Demarrer()
-        Assert.Equal("Trophee des ecoles", oMenu.TextBoxNameEpreuve.Text)
-        Assert.Equal("Nantes", oMenu.TextBoxLieuEpreuve.Text)
+        Assert.Equal("Trophée des écoles", oMenu.TextBoxNameEpreuve.Text)
+        Assert.Equal("Orléans été", oMenu.TextBoxLieuEpreuve.Text)
     End Sub
 
     <Fact>
