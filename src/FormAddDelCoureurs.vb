@@ -430,9 +430,9 @@ Public Class FormAddDelCoureurs
                     ' The dossard is stored through CInt, so its text matches the CInt text used
                     ' by the lookups that fill the grids and by removal.
                     vrowCoureurNew.SetAttribute("Dossard", CInt(datExcelSauv.Tables(0).Rows(vintIndiceATraiter).Item(0).ToString))
-                    vrowCoureurNew.SetAttribute("Nom", datExcelSauv.Tables(0).Rows(vintIndiceATraiter).Item(1).ToString)
+                    vrowCoureurNew.SetAttribute("Nom", datExcelSauv.Tables(0).Rows(vintIndiceATraiter).Item(1).ToString.ToUpper)
                     vrowCoureurNew.SetAttribute("Prenom", Microsoft.VisualBasic.Left(datExcelSauv.Tables(0).Rows(vintIndiceATraiter).Item(2).ToString, 1).ToUpper & Mid(datExcelSauv.Tables(0).Rows(vintIndiceATraiter).Item(2).ToString, 2).ToLower)
-                    vrowCoureurNew.SetAttribute("Club", datExcelSauv.Tables(0).Rows(vintIndiceATraiter).Item(3).ToString)
+                    vrowCoureurNew.SetAttribute("Club", datExcelSauv.Tables(0).Rows(vintIndiceATraiter).Item(3).ToString.ToUpper)
                     vrowCoureurNew.SetAttribute("Annee", datExcelSauv.Tables(0).Rows(vintIndiceATraiter).Item(4).ToString)
                     vrowCoureurNew.SetAttribute("Licence", datExcelSauv.Tables(0).Rows(vintIndiceATraiter).Item(5).ToString)
                     vrowCoureurNew.SetAttribute("Categorie", datExcelSauv.Tables(0).Rows(vintIndiceATraiter).Item(6).ToString)
@@ -456,7 +456,7 @@ Public Class FormAddDelCoureurs
                     Dim locPrgEtapCat As String = FormMenuGENE.dictionaryCategories2(CStr(ComboBoxCategories.SelectedItem))
                     Dim locPrgEtapCatEpreuve As String = locPrgEtapCat.Replace("-", "_")
 
-                    Dim vstrNomClub As String = datExcelSauv.Tables(0).Rows(vintIndiceATraiter).Item(3).ToString
+                    Dim vstrNomClub As String = datExcelSauv.Tables(0).Rows(vintIndiceATraiter).Item(3).ToString.ToUpper
                     ' XPath 1.0 literals have no escape, so a name holding an apostrophe is
                     ' wrapped in double quotes instead. No literal can hold a name with both quote
                     ' kinds.
@@ -472,7 +472,7 @@ Public Class FormAddDelCoureurs
                         ' Création d'un élément dans le ROOT / CLUB(xmlEleVirtual)
                         Dim vrowClubNew As XmlElement = vnodXmlClub.CloneNode(True)
                         ' Mise à jour du Attribute 'Name' de ROOT / CLUB(vrowClubNew)
-                        vrowClubNew.SetAttribute("Name", datExcelSauv.Tables(0).Rows(vintIndiceATraiter).Item(3).ToString)
+                        vrowClubNew.SetAttribute("Name", datExcelSauv.Tables(0).Rows(vintIndiceATraiter).Item(3).ToString.ToUpper)
                         ' Mise à jour du Attribute 'PL' de ROOT / CLUB(vrowClubNew) 0
                         If vrowClubNew.Attributes("PL") IsNot Nothing Then
                             vrowClubNew.Attributes("PL").Value = 0

@@ -217,9 +217,9 @@ Public Class FormImportCoureurs
                     For i As Integer = 0 To dataSetINTER.Tables(0).Rows.Count - 1
 
 
-                        ' Substring match on column 6 of the export, case-sensitive. "Benjamin"
-                        ' selects the same riders for BENJAMINS, BENJAMINS-G and BENJAMINS-F.
-                        If dataSetINTER.Tables(0).Rows(i).Item(6).ToString.Contains(sYear) Then
+                        ' Substring match on column 6 of the export, case-sensitive, and the
+                        ' sex of column 4 against sCategory: BENJAMINS-G takes only the boys.
+                        If dataSetINTER.Tables(0).Rows(i).Item(6).ToString.Contains(sYear) And dataSetINTER.Tables(0).Rows(i).Item(4).ToString Like sCategory Then
 
                             Dim y As Integer = 0
                             bGlobalPrésence = True

@@ -24,7 +24,11 @@ Public Class ImportInternetTests
     Private Shared ReadOnly EnteteInternet As Object() = {"N", "Epreuve", "Prénom", "Nom", "Sexe", "Licence", "Catégorie", "Type", "Club", "", "", "Naissance"}
 
     Private Function Ouvrir(ParamArray aLignes As Object()()) As LogicielEcoleVelo.FormMenuGENE
-        Preparer("CHECKED-ROUTE/CheckBox_ROUTE_PO_JEUX", "True")
+        Return Ouvrir({"CHECKED-ROUTE/CheckBox_ROUTE_PO_JEUX", "True"}, aLignes)
+    End Function
+
+    Private Function Ouvrir(ByVal aCles As String(), ByVal aLignes As Object()()) As LogicielEcoleVelo.FormMenuGENE
+        Preparer(aCles)
         CreerLstCoureurs()
         CreerXls(IO.Path.Combine(Dossier, "INDATA", "LstInternet.xls"), New Dictionary(Of String, Object()()) From {{"Feuil1", {EnteteInternet}.Concat(aLignes).ToArray()}})
         Dim oMenu = Demarrer()
@@ -44,6 +48,23 @@ Public Class ImportInternetTests
         Assert.Equal("", Presence("PUPILLES", 12))
         Assert.NotNull(Xml("LstCoureurs.xml").SelectSingleNode("/COUREURS/POUSSINS/Coureur[@Dossard='4']"))
         Assert.False(oMenu.ButtonImpEngInternet.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub LesEngagesVontDansLaCategorieDeLeurSexe()
+        Dim oMenu = Ouvrir({"CHECKED-ROUTE/CheckBox_ROUTE_BE_G_JEUX", "True", "CHECKED-ROUTE/CheckBox_ROUTE_BE_F_JEUX", "True"},
+                           {New Object() {1, "E", "Max", "BLANC", "H", "12345678923", "Benjamin", "", "VC Nantes", "", "", "01/02/2007"},
+                            New Object() {2, "E", "Jade", "LEFEVRE", "D", "12345678932", "Benjamin", "", "ES Cholet", "", "", "01/02/2007"}})
+        Quand("FormImportCoureurs", Sub(f)
+                                        Dim oBouton = CType(f, LogicielEcoleVelo.FormImportCoureurs).ButtonImporter
+                                        If oBouton.Enabled Then oBouton.PerformClick() Else f.Close()
+                                    End Sub)
+        oMenu.ButtonImpEngInternet.PerformClick()
+        Attendre()
+
+        Dim oCoureurs = Xml("LstCoureurs.xml")
+        Assert.Equal({"23"}, oCoureurs.SelectNodes("/COUREURS/BENJAMINS-G/Coureur/@Dossard").Cast(Of XmlNode).Select(Function(n) n.Value))
+        Assert.Equal({"32"}, oCoureurs.SelectNodes("/COUREURS/BENJAMINS-F/Coureur/@Dossard").Cast(Of XmlNode).Select(Function(n) n.Value))
     End Sub
 
     <Fact>
@@ -83,7 +104,9 @@ Public Class AjoutSuppressionTests
         Assert.NotNull(Xml("LstCoureurs.xml").SelectSingleNode("/COUREURS/POUSSINS/Coureur[@Dossard='4']"))
         Assert.NotNull(Xml("ROUTE_PO_JEUX.xml").SelectSingleNode("/COUREURS/POUSSINS/Coureur[@Dossard='4'][@TTemps='']"))
         Assert.Equal("X", Presence("POUSSINS", 4))
-        Assert.Equal(4, Xml("LstClubs.xml").SelectNodes("/CLUBS/Club/@PO").Cast(Of XmlNode).Sum(Function(n) CInt(n.Value)))
+        ' "VC Nantes" in the sheet is the club imported as VC NANTES
+        Assert.Equal(2, Xml("LstClubs.xml").SelectNodes("/CLUBS/Club").Count)
+        Assert.Equal("3", Xml("LstClubs.xml").SelectSingleNode("/CLUBS/Club[@Name='VC NANTES']/@PO").Value)
 
         oForm.ComboBoxCategories.SelectedItem = "POUSSINS"
         Attendre()

@@ -110,7 +110,7 @@ Public Module Donnees
         End Using
     End Sub
 
-    ''' <summary>INDATA\LstCoureurs.xls: POUSSINS and PUPILLES (present: 1, 2, 3 and 11), the other sheets empty.</summary>
+    ''' <summary>INDATA\LstCoureurs.xls: POUSSINS and PUPILLES (present: 1, 2, 3 and 11), one boy and one girl of BENJAMINS-G / -F, the other sheets empty.</summary>
     Public Sub CreerLstCoureurs()
         Dim dicFeuilles As New Dictionary(Of String, Object()())
         For Each sCategorie In {"PRE-LICENCIES", "POUSSINS", "PUPILLES", "BENJAMINS", "BENJAMINS-G", "BENJAMINS-F", "MINIMES", "MINIMES-G", "MINIMES-F"}
@@ -124,6 +124,8 @@ Public Module Donnees
         dicFeuilles("PUPILLES") = {EnteteCoureurs,
             New Object() {11, "BERNARD", "Tom", "ES Cholet", 2009, "12345678911", "PU1", "X"},
             New Object() {12, "ROUX", "Eva", "VC Nantes", 2008, "12345678912", "PU2-F", Nothing}}
+        dicFeuilles("BENJAMINS-G") = {EnteteCoureurs, New Object() {23, "BLANC", "Max", "VC Nantes", 2007, "12345678923", "BE2", Nothing}}
+        dicFeuilles("BENJAMINS-F") = {EnteteCoureurs, New Object() {32, "LEFEVRE", "Jade", "ES Cholet", 2007, "12345678932", "BE2-F", Nothing}}
         CreerXls(IO.Path.Combine(Dossier, "INDATA", "LstCoureurs.xls"), dicFeuilles)
     End Sub
 
