@@ -381,9 +381,9 @@ Public Class FormCourseChrono
             Next
         End If
         If locTypeCourse = "Vitesse" Or locTypeCourse = "Cyclo-Cross" Then
-            ' Vitesse and Cyclo-Cross rank on the raw time. Both formats are fixed width, so text
-            ' order matches time order.
-            DataGridViewCourse.Sort(DataGridViewCourse.Columns("Temps"), ComponentModel.ListSortDirection.Ascending)
+            ' Vitesse and Cyclo-Cross rank on the raw time text. Both formats are fixed width, so
+            ' text order matches time order.
+            DataGridViewCourse.Sort(Comparer(Of Object).Create(Function(a, b) String.Compare(CStr(a.Cells("Temps").Value), CStr(b.Cells("Temps").Value))))
             For iClassementCycro As Integer = 0 To DataGridViewCourse.RowCount - 1
                 If DataGridViewCourse.Rows.Item(iClassementCycro).Cells(4).Value <> "" Then
                     If DataGridViewCourse.Rows.Item(iClassementCycro).Cells(4).Value = locTempsN_1 Then : DataGridViewCourse.Rows.Item(iClassementCycro).Cells(5).Value = iTempsN_1

@@ -465,6 +465,8 @@ Module ModuleClassementClub
                         ' events were held (indexElimine = 2).
                         pointClubPourCompare += CInt(xmlSelect.Attributes("PtsRetenu").Value)
                         If indexElimine = 2 Then pointClubPourCompare += CInt(xmlSelect2.Attributes("PtsRetenu").Value)
+                        ' The next group starts again from nothing.
+                        pointElimine = 0 : nElimine = 0 : indexElimine = 0
                     Else
                         ' This event is not the one that completes the group, so it is held back.
                         ' The first held event is kept in xmlSelect with its results copied to

@@ -934,7 +934,9 @@ Public Class PrintClassementIndividuel
             xBound = (X - 5 - Me.iLongueurWith) / 2
             yBound = textbox.Bottom
 
-            For columnPageCurrent = pages(i).startCol To pages(i).startCol + DataGridViewReportHeader.ColumnCount - 1
+            ' The band grid has its own columns over the first page's detail columns: it is drawn
+            ' on the pages that start at column 0 only.
+            For columnPageCurrent = 0 To If(pages(i).startCol = 0, DataGridViewReportHeader.ColumnCount, 0) - 1
                 r = New Rectangle(xBound, yBound, DataGridViewReportHeader.Columns(columnPageCurrent).Width, DataGridViewReportHeader.ColumnHeadersHeight)
                 ' The "Libelle" band gets no fill and no border, and its text is empty, so the
                 ' space over the base columns stays blank.

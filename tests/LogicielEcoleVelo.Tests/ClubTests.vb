@@ -1,9 +1,9 @@
 Public Class ClubTests
 
-    ''' <summary>Team mode, games for POUSSINS and PUPILLES with the places the sheets saved.</summary>
-    Private Function Preparer() As LogicielEcoleVelo.FormMenuGENE
-        Dim oMenu = Importer("CheckBox_ROUTE_PO_JEUX", "CheckBox_ROUTE_PU_JEUX")
-        For Each sCourse In {"ROUTE_PO_JEUX.xml|POUSSINS|1=2|2=1|3=3", "ROUTE_PU_JEUX.xml|PUPILLES|11=1"}
+    ''' <summary>Team mode, these races ("file|category|bib=place|...") with the places the sheets saved.</summary>
+    Private Function Preparer(ParamArray aCourses As String()) As LogicielEcoleVelo.FormMenuGENE
+        Dim oMenu = Importer(aCourses.Select(Function(s) "CheckBox_" & s.Split("."c)(0)).ToArray())
+        For Each sCourse In aCourses
             Dim aCourse = sCourse.Split("|"c)
             Dim oCourse = Xml(aCourse(0))
             For Each sPlace In aCourse.Skip(2)
@@ -21,7 +21,7 @@ Public Class ClubTests
 
     <Fact>
     Public Sub LaPenaliteArbitreSAjouteAuxPointsDuClub()
-        Dim oMenu = Preparer()
+        Dim oMenu = Preparer("ROUTE_PO_JEUX.xml|POUSSINS|1=2|2=1|3=3", "ROUTE_PU_JEUX.xml|PUPILLES|11=1")
         oMenu.ButtonClassClub.PerformClick()
         Dim iSansPenalite As Integer = CInt(Club("ES CHOLET", "Point"))
 
@@ -37,6 +37,23 @@ Public Class ClubTests
         oMenu.ButtonClassClub.PerformClick()
         Assert.Equal(iSansPenalite + 5, CInt(Club("ES CHOLET", "Point")))
         Assert.True(oMenu.ButtonEXCELPDF.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub ChaqueGroupeDEpreuvesCompteDansLesPointsDuClub()
+        ' Two categories a race: JEUX + QCM make one group of 4, MECA + CYCLO the next
+        Dim aCourses As New List(Of String)
+        For Each sCourse In {"JEUX", "QCM", "MECA", "CYCLO_P"}
+            aCourses.Add("ROUTE_PO_" & sCourse & ".xml|POUSSINS|1=1|2=2|3=3")
+            aCourses.Add("ROUTE_PU_" & sCourse & ".xml|PUPILLES|11=1")
+        Next
+        Dim oMenu = Preparer(aCourses.ToArray())
+        oMenu.ButtonClassClub.PerformClick()
+
+        For Each oClub As XmlNode In Xml("LstClubs.xml").SelectNodes("/CLUBS/Club")
+            Assert.Equal(4, oClub.SelectNodes("Course").Count)
+            Assert.Equal(oClub.SelectNodes("Course/@PtsRetenu").Cast(Of XmlNode).Sum(Function(n) CInt(n.Value)), CInt(oClub.Attributes("Point").Value))
+        Next
     End Sub
 
 End Class

@@ -127,11 +127,12 @@ Public Class CourseMecaVitesseTests
                                     oVitesse.RichTextBoxSS.Text = sSS : oVitesse.RichTextBoxCCC.Text = sCCC
                                     If bDernier Then oVitesse.ButtonExit.PerformClick() Else oVitesse.ButtonSuivant.PerformClick()
                                 End Sub)
-        AChaqueFois("FormVitesse", Saisir("12", "500", False), Saisir("11", "900", True))
+        ' Less than a second apart, and every rider timed
+        AChaqueFois("FormVitesse", Saisir("12", "500", False), Saisir("11", "900", False), Saisir("12", "100", True))
         Cliquer(oCourse.DataGridViewCourse, 0)
         oCourse.Close()
 
-        Assert.Equal({"2", "1", ""}, {Place("ROUTE_PO_VITESSE_T.xml", 1), Place("ROUTE_PO_VITESSE_T.xml", 2), Place("ROUTE_PO_VITESSE_T.xml", 3)})
+        Assert.Equal({"3", "1", "2"}, {Place("ROUTE_PO_VITESSE_T.xml", 1), Place("ROUTE_PO_VITESSE_T.xml", 2), Place("ROUTE_PO_VITESSE_T.xml", 3)})
     End Sub
 
 End Class

@@ -66,6 +66,18 @@ Public Class ImpressionTests
     End Sub
 
     <Fact>
+    Public Sub LeClassementIndividuelDeSixCoursesTientSurPlusieursPages()
+        Dim aCourses = {"JEUX", "QCM", "MECA", "CYCLO_P", "VITESSE_T", "ROUTE"}.Select(Function(s) "CheckBox_ROUTE_PO_" & s).ToArray()
+        Dim oMenu = Importer(aCourses)
+        LogicielEcoleVelo.Calcul_ClassInd("POUSSINS")
+
+        Dim iPages As Integer
+        Apercu(Sub() oMenu.ToolStripMenuItem_ClassInd_PO.PerformClick(), iPages)
+        Assert.True(iPages > 1)
+        Ferme(oMenu)
+    End Sub
+
+    <Fact>
     Public Sub LeClassementDesClubsEtSonDetail()
         Dim oMenu = Importer("CheckBox_ROUTE_PO_JEUX", "CheckBox_ROUTE_PU_JEUX")
         oMenu.ButtonClassClub.PerformClick()
