@@ -31,7 +31,7 @@ Partial Class FormFicheSecurite
         Me.DataGridViewReport.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DataGridViewReport.Location = New System.Drawing.Point(1, 60)
+        Me.DataGridViewReport.Location = New System.Drawing.Point(1, 100)
         Me.DataGridViewReport.Name = "DataGridViewReport"
         Me.DataGridViewReport.ReadOnly = True
         Me.DataGridViewReport.RowHeadersVisible = False
@@ -43,7 +43,7 @@ Partial Class FormFicheSecurite
         Me.LabelEtat.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelEtat.Location = New System.Drawing.Point(6, 4)
         Me.LabelEtat.Name = "LabelEtat"
-        Me.LabelEtat.Size = New System.Drawing.Size(650, 50)
+        Me.LabelEtat.Size = New System.Drawing.Size(650, 90)
         Me.LabelEtat.TabIndex = 2
         Me.LabelEtat.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -61,7 +61,7 @@ Partial Class FormFicheSecurite
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(784, 561)
+        Me.ClientSize = New System.Drawing.Size(784, 601)
         Me.Controls.Add(Me.ButtonPrinter)
         Me.Controls.Add(Me.LabelEtat)
         Me.Controls.Add(Me.DataGridViewReport)

@@ -672,6 +672,8 @@ Partial Public Class FormMenuGENE
         Next
 
         ToolStripMenuPrinter.Enabled = bImport
+        ' Le secours Excel travaille sur les fichiers de course : epreuve non cloturee
+        ToolStripMenuSecours.Enabled = bImport And Not bLockLogiciel
         ToolStripMenuItem_Emargement.Enabled = bImport
         ToolStripMenuItem_Course.Enabled = bImport
         ToolStripMenuItem_ClassInd.Enabled = bImport

@@ -123,6 +123,10 @@ Namespace Global.Microsoft.Office.Interop.Excel
                 For iCol As Integer = 0 To iMaxCol
                     oNouvelle.SetColumnWidth(iCol, oFeuille.GetColumnWidth(iCol))
                 Next
+                oNouvelle.FitToPage = oFeuille.FitToPage
+                oNouvelle.PrintSetup.Landscape = oFeuille.PrintSetup.Landscape
+                oNouvelle.PrintSetup.FitWidth = oFeuille.PrintSetup.FitWidth
+                oNouvelle.PrintSetup.FitHeight = oFeuille.PrintSetup.FitHeight
             Next
             Return oCible
         End Function
@@ -379,9 +383,17 @@ Namespace Global.Microsoft.Office.Interop.Excel
             End Get
         End Property
 
+        ''' <summary>At least the width of the column's longest text (NPOI measures less under Mono).</summary>
         Public Sub AutoFit()
+            Dim oFormat As New DataFormatter()
             For c As Integer = c1 To c2
                 Feuille.AutoSizeColumn(c - 1)
+                Dim iLongueur As Integer = 0
+                For Each oLigne As IRow In Feuille
+                    Dim oCellule As ICell = oLigne.GetCell(c - 1)
+                    If oCellule IsNot Nothing Then iLongueur = Math.Max(iLongueur, oFormat.FormatCellValue(oCellule).Length)
+                Next
+                Feuille.SetColumnWidth(c - 1, Math.Max(Feuille.GetColumnWidth(c - 1), Math.Min(255, iLongueur + 2) * 256))
             Next
         End Sub
 

@@ -73,6 +73,7 @@ Public Class ClotureTests
         Assert.True(oMenu.CheckBox_ROUTE_PO_JEUX.Checked)
         Assert.True(oMenu.ToolStripMenuPrinter.Enabled)
         Assert.True(oMenu.ToolStripMenuItem_Course_PO_JEUX.Enabled)
+        Assert.False(oMenu.ToolStripMenuSecours.Enabled)
     End Sub
 
 End Class

@@ -49,6 +49,7 @@ Public Class MenuTests
         Assert.Equal(-1, oMenu.dictionaryCategories1("BENJAMINS-G"))
         Assert.Equal(0, oMenu.dictionaryCategories1("BENJAMINS"))
         Assert.Equal("False", LireIni("ENABLED", "ButtonValEpreuves"))
+        Assert.False(oMenu.ToolStripMenuSecours.Enabled)
 
         oMenu = Demarrer()
         Assert.False(oMenu.ButtonValEpreuves.Enabled)
@@ -76,6 +77,7 @@ Public Class MenuTests
         Assert.Equal(-1, oMenu.dictionaryCategories1("BENJAMINS-F"))
         Assert.Equal(0, oMenu.dictionaryCategories1("PUPILLES"))
 
+        Assert.True(oMenu.ToolStripMenuSecours.Enabled)
         Assert.True(oMenu.ToolStripMenuItem_Course_BE_F.Available)
         Assert.True(oMenu.ToolStripMenuItem_Course_BE_F_CYCLO.Enabled)
         Assert.False(oMenu.ToolStripMenuItem_Course_BE_F_JEUX.Available)
