@@ -407,6 +407,7 @@ Public Class FormAddDelCoureurs
         ' ---- Etape 2 : Ajout du ROOT / CLUB (mis à jour le nombre de coureur EXT/LOC) avec le fichier LstClubs.xml
         ' ---- (uniquement si le coureur est marqué CHECKED)
         vintRowIndex = e.RowIndex
+        If vintRowIndex < 0 Then Exit Sub
         MsgBox("Ajout du coureur : " & DataGridViewADD.Rows(vintRowIndex).Cells(1).Value & _
                " (" & DataGridViewADD.Rows(vintRowIndex).Cells(0).Value & ")")
         vdocValSauve = False
@@ -550,13 +551,13 @@ Public Class FormAddDelCoureurs
                             ' Mise à jour EquipeComplete
                             ' PO
                             If vnodXmlClub.Attributes("PO") IsNot Nothing Then
-                                If vnodXmlClub.Attributes("PO").Value <> 0 And vnodXmlClub.Attributes("PO").Value <> "" Then
+                                If vnodXmlClub.Attributes("PO").Value <> "" AndAlso vnodXmlClub.Attributes("PO").Value <> 0 Then
                                     vintEquipeComplete += 1
                                 End If
                             End If
                             ' PU
                             If vnodXmlClub.Attributes("PU") IsNot Nothing Then
-                                If vnodXmlClub.Attributes("PU").Value <> 0 And vnodXmlClub.Attributes("PU").Value <> "" Then
+                                If vnodXmlClub.Attributes("PU").Value <> "" AndAlso vnodXmlClub.Attributes("PU").Value <> 0 Then
                                     ' Si PU = 1 le club a 1 départ
                                     ' Si PU = 2 le club a 2 départ
                                     If vnodXmlClub.Attributes("PU").Value = 1 Then
@@ -568,7 +569,7 @@ Public Class FormAddDelCoureurs
                             End If
                             ' BE
                             If vnodXmlClub.Attributes("BE") IsNot Nothing Then
-                                If vnodXmlClub.Attributes("BE").Value <> 0 And vnodXmlClub.Attributes("BE").Value <> "" Then
+                                If vnodXmlClub.Attributes("BE").Value <> "" AndAlso vnodXmlClub.Attributes("BE").Value <> 0 Then
                                     ' Si BE = 1 le club a 1 départ
                                     ' Si BE = 2 le club a 2 départ
                                     If vnodXmlClub.Attributes("BE").Value = 1 Then
@@ -580,7 +581,7 @@ Public Class FormAddDelCoureurs
                             End If
                             ' BE-G
                             If vnodXmlClub.Attributes("BE-G") IsNot Nothing Then
-                                If vnodXmlClub.Attributes("BE-G").Value <> 0 And vnodXmlClub.Attributes("BE-G").Value <> "" Then
+                                If vnodXmlClub.Attributes("BE-G").Value <> "" AndAlso vnodXmlClub.Attributes("BE-G").Value <> 0 Then
                                     ' Si BE-G = 1 le club a 1 départ
                                     ' Si BE-G = 2 le club a 2 départ
                                     If vnodXmlClub.Attributes("BE-G").Value = 1 Then
@@ -592,13 +593,13 @@ Public Class FormAddDelCoureurs
                             End If
                             ' MI
                             If vnodXmlClub.Attributes("MI") IsNot Nothing Then
-                                If vnodXmlClub.Attributes("MI").Value <> 0 And vnodXmlClub.Attributes("MI").Value <> "" Then
+                                If vnodXmlClub.Attributes("MI").Value <> "" AndAlso vnodXmlClub.Attributes("MI").Value <> 0 Then
                                     vintEquipeComplete += 1
                                 End If
                             End If
                             ' MI-G
                             If vnodXmlClub.Attributes("MI-G") IsNot Nothing Then
-                                If vnodXmlClub.Attributes("MI-G").Value <> 0 And vnodXmlClub.Attributes("MI-G").Value <> "" Then
+                                If vnodXmlClub.Attributes("MI-G").Value <> "" AndAlso vnodXmlClub.Attributes("MI-G").Value <> 0 Then
                                     vintEquipeComplete += 1
                                 End If
                             End If
@@ -685,7 +686,7 @@ Public Class FormAddDelCoureurs
         Try
             Dim vcmdRole = New OleDbCommand()
             ' This connection omits IMEX=1, unlike the one used for reading.
-            Dim vtcnWrite = New OleDbConnection("Provider=" & FormMenuGENE.sGlobalProviderOleDb & ";Data Source=" & FormMenuGENE.sGlobalDirectoryPathINFIC & "\LstCoureurs.xls" & ";Extended Properties=""Excel 8.0;HDR=Yes""")
+            Using vtcnWrite As New OleDbConnection("Provider=" & FormMenuGENE.sGlobalProviderOleDb & ";Data Source=" & FormMenuGENE.sGlobalDirectoryPathINFIC & "\LstCoureurs.xls" & ";Extended Properties=""Excel 8.0;HDR=Yes""")
 
             vtcnWrite.Open()
 
@@ -699,6 +700,7 @@ Public Class FormAddDelCoureurs
 
             ' Fermeture de la connexion
             vtcnWrite.Close()
+            End Using
         Catch vexError As Exception
             MsgBox(vexError.ToString)
         End Try
@@ -730,6 +732,7 @@ Public Class FormAddDelCoureurs
         ' ---- Etape 5 : Retrait dans le ROOT / CLUB (mis à jour le nombre de coureur EXT/LOC)
         ' ---- (uniquement si le coureur est marqué CHECKED)
         vintRowIndex = e.RowIndex
+        If vintRowIndex < 0 Then Exit Sub
         MsgBox("Suppression du coureur : " & DataGridViewDEL.Rows(vintRowIndex).Cells(1).Value & _
                " (" & DataGridViewDEL.Rows(vintRowIndex).Cells(0).Value & ")")
         vdocValSauve = False
@@ -777,14 +780,19 @@ Public Class FormAddDelCoureurs
             ' vintEquipeComplete follows the same rule as on adding. Example: after the decrement,
             ' PO=0 and BE-F=1 give a total of 1, so the club stays, with a team count of 0.
             vintEquipeComplete = 0
+            If vnodXmlAffectationPrgEtapCat.Attributes("PL") IsNot Nothing Then
+                If vnodXmlAffectationPrgEtapCat.Attributes("PL").Value <> "" AndAlso vnodXmlAffectationPrgEtapCat.Attributes("PL").Value <> 0 Then
+                    vintPuncLOC += vnodXmlAffectationPrgEtapCat.Attributes("PL").Value
+                End If
+            End If
             If vnodXmlAffectationPrgEtapCat.Attributes("PO") IsNot Nothing Then
-                If vnodXmlAffectationPrgEtapCat.Attributes("PO").Value <> 0 And vnodXmlAffectationPrgEtapCat.Attributes("PO").Value <> "" Then
+                If vnodXmlAffectationPrgEtapCat.Attributes("PO").Value <> "" AndAlso vnodXmlAffectationPrgEtapCat.Attributes("PO").Value <> 0 Then
                     vintEquipeComplete += 1
                     vintPuncLOC += vnodXmlAffectationPrgEtapCat.Attributes("PO").Value
                 End If
             End If
             If vnodXmlAffectationPrgEtapCat.Attributes("PU") IsNot Nothing Then
-                If vnodXmlAffectationPrgEtapCat.Attributes("PU").Value <> 0 And vnodXmlAffectationPrgEtapCat.Attributes("PU").Value <> "" Then
+                If vnodXmlAffectationPrgEtapCat.Attributes("PU").Value <> "" AndAlso vnodXmlAffectationPrgEtapCat.Attributes("PU").Value <> 0 Then
                     ' Si PU = 1 le club a 1 départ
                     ' Si PU = 2 le club a 2 départ
                     If vnodXmlAffectationPrgEtapCat.Attributes("PU").Value = 1 Then
@@ -796,7 +804,7 @@ Public Class FormAddDelCoureurs
                 End If
             End If
             If vnodXmlAffectationPrgEtapCat.Attributes("BE") IsNot Nothing Then
-                If vnodXmlAffectationPrgEtapCat.Attributes("BE").Value <> 0 And vnodXmlAffectationPrgEtapCat.Attributes("BE").Value <> "" Then
+                If vnodXmlAffectationPrgEtapCat.Attributes("BE").Value <> "" AndAlso vnodXmlAffectationPrgEtapCat.Attributes("BE").Value <> 0 Then
                     ' Si BE = 1 le club a 1 départ
                     ' Si BE = 2 le club a 2 départ
                     If vnodXmlAffectationPrgEtapCat.Attributes("BE").Value = 1 Then
@@ -808,7 +816,7 @@ Public Class FormAddDelCoureurs
                 End If
             End If
             If vnodXmlAffectationPrgEtapCat.Attributes("BE-G") IsNot Nothing Then
-                If vnodXmlAffectationPrgEtapCat.Attributes("BE-G").Value <> 0 And vnodXmlAffectationPrgEtapCat.Attributes("BE-G").Value <> "" Then
+                If vnodXmlAffectationPrgEtapCat.Attributes("BE-G").Value <> "" AndAlso vnodXmlAffectationPrgEtapCat.Attributes("BE-G").Value <> 0 Then
                     ' Si BE-G = 1 le club a 1 départ
                     ' Si BE-G = 2 le club a 2 départ
                     If vnodXmlAffectationPrgEtapCat.Attributes("BE-G").Value = 1 Then
@@ -820,24 +828,24 @@ Public Class FormAddDelCoureurs
                 End If
             End If
             If vnodXmlAffectationPrgEtapCat.Attributes("BE-F") IsNot Nothing Then
-                If vnodXmlAffectationPrgEtapCat.Attributes("BE-F").Value <> 0 And vnodXmlAffectationPrgEtapCat.Attributes("BE-F").Value <> "" Then
+                If vnodXmlAffectationPrgEtapCat.Attributes("BE-F").Value <> "" AndAlso vnodXmlAffectationPrgEtapCat.Attributes("BE-F").Value <> 0 Then
                     vintPuncLOC += vnodXmlAffectationPrgEtapCat.Attributes("BE-F").Value
                 End If
             End If
             If vnodXmlAffectationPrgEtapCat.Attributes("MI") IsNot Nothing Then
-                If vnodXmlAffectationPrgEtapCat.Attributes("MI").Value <> 0 And vnodXmlAffectationPrgEtapCat.Attributes("MI").Value <> "" Then
+                If vnodXmlAffectationPrgEtapCat.Attributes("MI").Value <> "" AndAlso vnodXmlAffectationPrgEtapCat.Attributes("MI").Value <> 0 Then
                     vintEquipeComplete += 1
                     vintPuncLOC += vnodXmlAffectationPrgEtapCat.Attributes("MI").Value
                 End If
             End If
             If vnodXmlAffectationPrgEtapCat.Attributes("MI-G") IsNot Nothing Then
-                If vnodXmlAffectationPrgEtapCat.Attributes("MI-G").Value <> 0 And vnodXmlAffectationPrgEtapCat.Attributes("MI-G").Value <> "" Then
+                If vnodXmlAffectationPrgEtapCat.Attributes("MI-G").Value <> "" AndAlso vnodXmlAffectationPrgEtapCat.Attributes("MI-G").Value <> 0 Then
                     vintEquipeComplete += 1
                     vintPuncLOC += vnodXmlAffectationPrgEtapCat.Attributes("MI-G").Value
                 End If
             End If
             If vnodXmlAffectationPrgEtapCat.Attributes("MI-F") IsNot Nothing Then
-                If vnodXmlAffectationPrgEtapCat.Attributes("MI-F").Value <> 0 And vnodXmlAffectationPrgEtapCat.Attributes("MI-F").Value <> "" Then
+                If vnodXmlAffectationPrgEtapCat.Attributes("MI-F").Value <> "" AndAlso vnodXmlAffectationPrgEtapCat.Attributes("MI-F").Value <> 0 Then
                     vintPuncLOC += vnodXmlAffectationPrgEtapCat.Attributes("MI-F").Value
                 End If
             End If
@@ -882,7 +890,7 @@ Public Class FormAddDelCoureurs
         ' ---- Etape 6 : Mise à jour de la colonne "Présence à Vide" dans le fichier Excel
         Try
             Dim vcmdRole = New OleDbCommand()
-            Dim vtcnWrite = New OleDbConnection("Provider=" & FormMenuGENE.sGlobalProviderOleDb & ";Data Source=" & FormMenuGENE.sGlobalDirectoryPathINFIC & "\LstCoureurs.xls" & ";Extended Properties=""Excel 8.0;HDR=Yes""")
+            Using vtcnWrite As New OleDbConnection("Provider=" & FormMenuGENE.sGlobalProviderOleDb & ";Data Source=" & FormMenuGENE.sGlobalDirectoryPathINFIC & "\LstCoureurs.xls" & ";Extended Properties=""Excel 8.0;HDR=Yes""")
 
             vtcnWrite.Open()
 
@@ -895,6 +903,7 @@ Public Class FormAddDelCoureurs
 
             ' Fermeture de la connexion
             vtcnWrite.Close()
+            End Using
         Catch vexError As Exception
             MsgBox(vexError.ToString)
         End Try

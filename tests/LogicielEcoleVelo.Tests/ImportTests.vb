@@ -118,4 +118,17 @@ Public Class AjoutSuppressionTests
         Assert.Null(Xml("LstClubs.xml").SelectSingleNode("/CLUBS/Club[@Name='ES CHOLET']"))
     End Sub
 
+    <Fact>
+    Public Sub UnClubQuiGardeUnPreLicencieResteDansLaListe()
+        Dim oMenu = Importer("CheckBox_ROUTE_PO_JEUX", "CheckBox_ROUTE_PL_JEUX")
+        oMenu.ButtonAddDelCoureurs.PerformClick()
+        Attendre()
+        Dim oForm = Application.OpenForms.OfType(Of LogicielEcoleVelo.FormAddDelCoureurs)().First()
+        oForm.ComboBoxCategories.SelectedItem = "POUSSINS"
+        Attendre()
+        Repondre("OK")
+        Cliquer(oForm.DataGridViewDEL, Ligne(oForm.DataGridViewDEL, 2))
+        Assert.Equal("1", Xml("LstClubs.xml").SelectSingleNode("/CLUBS/Club[@Name='ES CHOLET']/@PL").Value)
+    End Sub
+
 End Class

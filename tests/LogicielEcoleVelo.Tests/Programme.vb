@@ -110,7 +110,7 @@ Public Module Donnees
         End Using
     End Sub
 
-    ''' <summary>INDATA\LstCoureurs.xls: POUSSINS and PUPILLES (present: 1, 2, 3 and 11), one boy and one girl of BENJAMINS-G / -F, the other sheets empty.</summary>
+    ''' <summary>INDATA\LstCoureurs.xls: POUSSINS and PUPILLES (present: 1, 2, 3 and 11), one boy and one girl of BENJAMINS-G / -F, one PRE-LICENCIES (present: 41), the other sheets empty.</summary>
     Public Sub CreerLstCoureurs()
         Dim dicFeuilles As New Dictionary(Of String, Object()())
         For Each sCategorie In {"PRE-LICENCIES", "POUSSINS", "PUPILLES", "BENJAMINS", "BENJAMINS-G", "BENJAMINS-F", "MINIMES", "MINIMES-G", "MINIMES-F"}
@@ -126,6 +126,7 @@ Public Module Donnees
             New Object() {12, "ROUX", "Eva", "VC Nantes", 2008, "12345678912", "PU2-F", Nothing}}
         dicFeuilles("BENJAMINS-G") = {EnteteCoureurs, New Object() {23, "BLANC", "Max", "VC Nantes", 2007, "12345678923", "BE2", Nothing}}
         dicFeuilles("BENJAMINS-F") = {EnteteCoureurs, New Object() {32, "LEFEVRE", "Jade", "ES Cholet", 2007, "12345678932", "BE2-F", Nothing}}
+        dicFeuilles("PRE-LICENCIES") = {EnteteCoureurs, New Object() {41, "GIRARD", "Noé", "ES Cholet", 2013, "12345678941", "PL", "X"}}
         CreerXls(IO.Path.Combine(Dossier, "INDATA", "LstCoureurs.xls"), dicFeuilles)
     End Sub
 
