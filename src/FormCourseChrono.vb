@@ -199,6 +199,7 @@ Public Class FormCourseChrono
 
     Private Sub DataGridViewCourse_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridViewCourse.CellClick
         Dim iRowIndex As Integer = e.RowIndex
+        If iRowIndex < 0 Then Exit Sub
         ' Starts at the clicked row and reopens the dialog for each row the user moves to.
         ' Placings are only recomputed once the user leaves the dialog.
         For iRowCourseChrono As Integer = iRowIndex To DataGridViewCourse.RowCount - 1                           ' Boucle sur toutes les lignes
