@@ -206,11 +206,6 @@ Public Class FormCoursePlace
             End If
          End If
       Next
-      ' positionne la 2eme form au bon endroit
-      FormLstDossard.Top = Me.Top + Me.Height + 2
-      ' This places the board 2 pixels under this window, centred horizontally.
-      FormLstDossard.Left = Me.Left + (Me.Width - FormLstDossard.Width) / 2
-
       ' création du X nombre de lignes (correspondant au nombre de coureurs)
       For idxRace As Integer = 1 To labelDossardNumber
          ' There is one row per rider of the heat, numbered from place 1. A row is prefilled only
@@ -287,6 +282,10 @@ Public Class FormCoursePlace
          Me.DataGridViewCourse.Width = LargeurDesColonnes + 3
       End If
       Me.CenterToScreen()
+      ' positionne la 2eme form au bon endroit
+      FormLstDossard.Top = Me.Top + Me.Height + 2
+      ' This places the board 2 pixels under this window, centred horizontally.
+      FormLstDossard.Left = Me.Left + (Me.Width - FormLstDossard.Width) / 2
 
    End Sub
 
@@ -304,7 +303,7 @@ Public Class FormCoursePlace
       ' column".
       If Not currentLine = -1 And currentColumn = 0 Then
          'lorsque le textBox a été effacé ou contient une erreur, alors le contenu avant modification correspond à un dossard vide => il n'y a rien a supprimer dans la listBox.
-         If String.IsNullOrEmpty(DataGridViewCourse.Rows(currentLine).Cells(0).Value) Or (Not String.IsNullOrEmpty(DataGridViewCourse.Rows(currentLine).Cells(0).ErrorText)) _
+         If String.IsNullOrEmpty(Convert.ToString(DataGridViewCourse.Rows(currentLine).Cells(0).Value)) Or (Not String.IsNullOrEmpty(DataGridViewCourse.Rows(currentLine).Cells(0).ErrorText)) _
             AndAlso Not DataGridViewCourse.Rows(currentLine).Cells(0).ErrorText = "ERROR 01003 : le dossard a été saisie au moins 2 fois" Then
             ' This branch is reached when the cell is empty, or when it carries an error other
             ' than the duplicate one, because And binds tighter than Or in the test above. Such a
@@ -365,7 +364,7 @@ Public Class FormCoursePlace
                ' The edited cell already holds its new value, so this counts only the other rows
                ' still carrying the old bib. previousNewLine ends on the last of them.
                For Each SearchDossard As DataGridViewRow In DataGridViewCourse.Rows
-                  If Not String.IsNullOrEmpty(SearchDossard.Cells("Dossard").Value) And (IsNumeric(SearchDossard.Cells("Dossard").Value)) Then
+                  If Not String.IsNullOrEmpty(Convert.ToString(SearchDossard.Cells("Dossard").Value)) And (IsNumeric(SearchDossard.Cells("Dossard").Value)) Then
                      If SearchDossard.Cells("Dossard").Value = locBeforeDossard Then
                         previousLine = previousLine + 1
                         ' The row index is the place minus one. This holds because rows are
@@ -404,7 +403,7 @@ Public Class FormCoursePlace
                   End If
                Else
                   For Each SearchDossard As DataGridViewRow In DataGridViewCourse.Rows
-                     If Not String.IsNullOrEmpty(SearchDossard.Cells("Dossard").Value) And (IsNumeric(SearchDossard.Cells("Dossard").Value)) Then
+                     If Not String.IsNullOrEmpty(Convert.ToString(SearchDossard.Cells("Dossard").Value)) And (IsNumeric(SearchDossard.Cells("Dossard").Value)) Then
                         If SearchDossard.Cells("Dossard").Value = locBeforeDossard Then
                            previousLine = SearchDossard.Cells("Classement").Value - 1
                            DataGridViewCourse.Rows(previousLine).Cells(0).ErrorText = "ERROR 01003 : le dossard a été saisie au moins 2 fois"
@@ -421,7 +420,7 @@ Public Class FormCoursePlace
          End If
 
          ' The old tile has already been handled above, so clearing the cell only blanks the row.
-         If String.IsNullOrEmpty(DataGridViewCourse.Rows(currentLine).Cells(0).Value) Then
+         If String.IsNullOrEmpty(Convert.ToString(DataGridViewCourse.Rows(currentLine).Cells(0).Value)) Then
             'supprime toutes les infos
             DataGridViewCourse.Rows(currentLine).Cells(0).ErrorText = ""
             DataGridViewCourse.Rows(currentLine).Cells(1).Value = ""
@@ -474,7 +473,7 @@ Public Class FormCoursePlace
                      ' Both rows, the edited one included, get the duplicate error. The tile stays
                      ' red until one of them is changed.
                      For Each SearchDossard As DataGridViewRow In DataGridViewCourse.Rows
-                        If Not String.IsNullOrEmpty(SearchDossard.Cells("Dossard").Value) And (IsNumeric(SearchDossard.Cells("Dossard").Value)) Then
+                        If Not String.IsNullOrEmpty(Convert.ToString(SearchDossard.Cells("Dossard").Value)) And (IsNumeric(SearchDossard.Cells("Dossard").Value)) Then
                            If SearchDossard.Cells("Dossard").Value = DataGridViewCourse.Rows(currentLine).Cells(0).Value Then
                               previousLine = SearchDossard.Cells("Classement").Value - 1
                               DataGridViewCourse.Rows(previousLine).Cells(0).ErrorText = "ERROR 01003 : le dossard a été saisie au moins 2 fois"
@@ -562,7 +561,7 @@ Public Class FormCoursePlace
                For Each coureurRes As DataGridViewRow In DataGridViewCourse.Rows
                   ' The last matching row wins. Duplicated bibs cannot get here, since their error
                   ' text blocks saving.
-                  If coureurRes.Cells("Dossard").Value = xnoeListCourseurs.Attributes("Dossard").Value Then
+                  If Convert.ToString(coureurRes.Cells("Dossard").Value) = xnoeListCourseurs.Attributes("Dossard").Value Then
                      datastr = coureurRes.Cells("Classement").Value
                   End If
                Next
