@@ -161,6 +161,7 @@ Public Class FormCourseSerie
         Dim XmlNodeClass As Xml.XmlNode
         Dim strChemin As String ' Chemin et nom du fichier
 
+        Try
         XmlDocumentChrono = New Xml.XmlDocument
         strChemin = FormMenuGENE.sGlobalDirectoryPathDATA & "\" + locNameFicXml + ".xml"
         ' The race file is reloaded here, so only Serie attributes are overwritten and other
@@ -172,11 +173,13 @@ Public Class FormCourseSerie
             ' Every row's bib must match a Coureur with a Serie attribute in the race file, or the
             ' lookup returns Nothing.
             XmlNodeClass = XmlDocumentChrono.SelectSingleNode("/COUREURS/" + locCategorie + "/Coureur[@Dossard='" & DataGridViewCourse.Rows(j).Cells(0).Value & "']")
-            XmlNodeClass.Attributes("Serie").Value = DataGridViewCourse.Rows(j).Cells(4).Value
+            XmlNodeClass.Attributes("Serie").Value = Convert.ToString(DataGridViewCourse.Rows(j).Cells(4).Value)
         Next
         XmlDocumentChrono.Save(strChemin)
+        Finally
         FormMenuGENE.Enabled = True
         FormMenuGENE.Activate()
+        End Try
     End Sub
 
 End Class
