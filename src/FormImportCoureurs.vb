@@ -412,10 +412,10 @@ Public Class FormImportCoureurs
         Dim dgwCoureur As DataGridView
         If locOrigine = "INTERNET" Then
             Try
-                Dim cmdImportCSV As New OleDb.OleDbCommand()
+                Using cmdImportCSV As New OleDb.OleDbCommand()
                 ' This connection omits IMEX, unlike the read connections, because it writes to
                 ' the master sheet.
-                Dim conExcelCoureur As New OleDb.OleDbConnection("Provider=" & FormMenuGENE.sGlobalProviderOleDb & ";Data Source=" & FormMenuGENE.sGlobalDirectoryPathINFIC & "\LstCoureurs.xls" & ";Extended Properties=""Excel 8.0;HDR=Yes""")
+                Using conExcelCoureur As New OleDb.OleDbConnection("Provider=" & FormMenuGENE.sGlobalProviderOleDb & ";Data Source=" & FormMenuGENE.sGlobalDirectoryPathINFIC & "\LstCoureurs.xls" & ";Extended Properties=""Excel 8.0;HDR=Yes""")
                 Dim insert_string As String
 
                 conExcelCoureur.Open()
@@ -457,11 +457,14 @@ Public Class FormImportCoureurs
                     End If
                 Next
                 conExcelCoureur.Close()
+                End Using
+                End Using
 
 
             Catch ex As Exception
-                ' Errors are only displayed. Import_Coureurs below still runs.
+                ' Errors are displayed and the import below is not run.
                 MsgBox(ex.ToString())
+                Exit Sub
             End Try
 
 
