@@ -103,6 +103,12 @@ Public Class FormJeux
 
     End Sub
 
+    Private Sub FormJeux_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+
+        ReleaseBackgroundImage(ButtonExit, ButtonPrecedant, ButtonSuivant)
+
+    End Sub
+
     'Saisie libre COUREUR-1
     Private IsSel As Boolean = True
 
@@ -138,9 +144,9 @@ Public Class FormJeux
             RichTextBoxMM.Focus()
             RichTextBoxMM.Select()
         Else
-            ' IsNumeric also accepts decimals, and CInt rounds them, so "12.6" is tested and
+            ' IsNumeric also accepts decimals, and they are rounded, so "12.6" is tested and
             ' stored as 13.
-            If CInt(RichTextBoxMM.Text) >= 0 And CInt(RichTextBoxMM.Text) <= 59 Then
+            If Math.Round(CDbl(RichTextBoxMM.Text)) >= 0 And Math.Round(CDbl(RichTextBoxMM.Text)) <= 59 Then
                 ' Pads to two digits, for example 7 becomes "07".
                 RichTextBoxMM.Text = Format(CInt(RichTextBoxMM.Text), "00")
                 ' Text was just replaced, so the centring is set again.
@@ -178,7 +184,7 @@ Public Class FormJeux
             RichTextBoxSS.Focus()
             RichTextBoxSS.Select()
         Else
-            If CInt(RichTextBoxSS.Text) >= 0 And CInt(RichTextBoxSS.Text) <= 59 Then
+            If Math.Round(CDbl(RichTextBoxSS.Text)) >= 0 And Math.Round(CDbl(RichTextBoxSS.Text)) <= 59 Then
                 RichTextBoxSS.Text = Format(CInt(RichTextBoxSS.Text), "00")
                 RichTextBoxSS.SelectionAlignment() = HorizontalAlignment.Center
                 IsSel = False
@@ -218,7 +224,7 @@ Public Class FormJeux
             RichTextBoxCCC.Focus()
             RichTextBoxCCC.Select()
         Else
-            If CInt(RichTextBoxCCC.Text) >= 0 And CInt(RichTextBoxCCC.Text) <= 999 Then
+            If Math.Round(CDbl(RichTextBoxCCC.Text)) >= 0 And Math.Round(CDbl(RichTextBoxCCC.Text)) <= 999 Then
                 RichTextBoxCCC.Text = Format(CInt(RichTextBoxCCC.Text), "000")
                 RichTextBoxCCC.SelectionAlignment() = HorizontalAlignment.Center
                 IsSel = False

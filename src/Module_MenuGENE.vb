@@ -24,6 +24,18 @@ Module Module_MenuGENE
         Return value.Substring(adjustedPosA)
     End Function
 
+    ''' <summary>
+    ''' Releases the background images that a form's Load read from files, when the form closes.
+    ''' Its next Load reads them again.
+    ''' </summary>
+    Sub ReleaseBackgroundImage(ParamArray aButtons As Button())
+        For Each oButton As Button In aButtons
+            Dim oImage As Image = oButton.BackgroundImage
+            oButton.BackgroundImage = Nothing
+            If oImage IsNot Nothing Then oImage.Dispose()
+        Next
+    End Sub
+
     Public Function ImportLogicielExcel(ByVal bVersion As Boolean) As Boolean
 
         Cursor.Current = Cursors.WaitCursor
