@@ -74,6 +74,13 @@ Public Class FormMECA
 
 	End Sub
 
+	Private Sub FormMeca_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+
+		'Libération des images chargées sur les Buttons
+		ReleaseBackgroundImage(ButtonExit, ButtonPrecedant, ButtonSuivant)
+
+	End Sub
+
 	Private Sub FormMeca_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
 		' Runs on every close, whichever of the three buttons closed the form, so the chrono
@@ -117,7 +124,7 @@ Public Class FormMECA
 		Else
 
 			'Contrôle Max et Min de la valeur saisie
-			If CType(RichTextBoxMM.Text, Integer) >= 0 And CType(RichTextBoxMM.Text, Integer) <= (60 - 1) Then
+			If Math.Round(CType(RichTextBoxMM.Text, Double)) >= 0 And Math.Round(CType(RichTextBoxMM.Text, Double)) <= (60 - 1) Then
 				' Pads to two digits, for example 7 becomes "07".
 				RichTextBoxMM.Text = Format(CType(RichTextBoxMM.Text, Integer), "00")
 				' Centering is set again because the text was just replaced.
@@ -164,7 +171,7 @@ Public Class FormMECA
 		Else
 
 			'Contrôle Max et Min de la valeur saisie
-			If CType(RichTextBoxSS.Text, Integer) >= 0 And CType(RichTextBoxSS.Text, Integer) <= (60 - 1) Then
+			If Math.Round(CType(RichTextBoxSS.Text, Double)) >= 0 And Math.Round(CType(RichTextBoxSS.Text, Double)) <= (60 - 1) Then
 
 				RichTextBoxSS.Text = Format(CType(RichTextBoxSS.Text, Integer), "00")
 				RichTextBoxSS.SelectionAlignment = HorizontalAlignment.Center
@@ -217,7 +224,7 @@ Public Class FormMECA
 		Else
 
 			'Contrôle Max et Min de la valeur saisie
-			If CType(RichTextBoxCCC.Text, Integer) >= 0 And CType(RichTextBoxCCC.Text, Integer) <= (1000 - 1) Then
+			If Math.Round(CType(RichTextBoxCCC.Text, Double)) >= 0 And Math.Round(CType(RichTextBoxCCC.Text, Double)) <= (1000 - 1) Then
 				RichTextBoxCCC.Text = Format(CType(RichTextBoxCCC.Text, Integer), "000")
 				RichTextBoxCCC.SelectionAlignment = HorizontalAlignment.Center
 				IsSel = False
