@@ -36,7 +36,7 @@ Partial Public Class FormMenuGENE
     ''' succeeded. lpFileName should be a full path, because a bare file name is looked up in the
     ''' Windows directory, not the application folder.
     ''' </summary>
-    Public Declare Ansi Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Long
+    Public Declare Ansi Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
     ''' <summary>
     ''' Win32 copies at most nSize-1 characters plus a terminating null into lpReturnedString and
     ''' returns the count copied, not counting the null. The caller must pass a string already at
