@@ -70,6 +70,11 @@ Public Class FormVitesse
         ' Runs on every close path, handing activation back to FormCourseChrono.
         FormCourseChrono.Activate()
     End Sub
+    '----------------------------------------------------------------------------------------------'
+    Private Sub FormVitesse_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        ' Libère les images de fond chargées à l'ouverture.
+        ReleaseBackgroundImage(ButtonExit, ButtonPrecedant, ButtonSuivant)
+    End Sub
     '################################# CONTROLE DES RICHTEXT ######################################'
     'single click 
     Private Sub RichTextBoxSS_Click(sender As Object, e As EventArgs) Handles RichTextBoxSS.Click
@@ -97,7 +102,7 @@ Public Class FormVitesse
         Else
             ' A decimal entry passes IsNumeric and CInt rounds it, so "12.6" is checked and stored
             ' as 13.
-            If CInt(RichTextBoxSS.Text) >= 0 And CInt(RichTextBoxSS.Text) <= 59 Then
+            If Math.Round(CDbl(RichTextBoxSS.Text)) >= 0 And Math.Round(CDbl(RichTextBoxSS.Text)) <= 59 Then
                 ' Pads to two digits, so "7" becomes "07".
                 RichTextBoxSS.Text = Format(CInt(RichTextBoxSS.Text), "00")
                 ' Setting Text replaces the content, so the centring is applied again.
@@ -136,7 +141,7 @@ Public Class FormVitesse
             RichTextBoxCCC.Select()
         Else
             ' Accepts 0 to 999, the same three-digit width as the "000" format.
-            If CInt(RichTextBoxCCC.Text) >= 0 And CInt(RichTextBoxCCC.Text) <= 999 Then
+            If Math.Round(CDbl(RichTextBoxCCC.Text)) >= 0 And Math.Round(CDbl(RichTextBoxCCC.Text)) <= 999 Then
                 ' Pads to three digits, so "5" becomes "005".
                 RichTextBoxCCC.Text = Format(CInt(RichTextBoxCCC.Text), "000")
                 RichTextBoxCCC.SelectionAlignment = HorizontalAlignment.Center
