@@ -173,6 +173,7 @@ Module ModuleClassementClub
                     ' Each child node of a club stands for one event type. Its Name is the prefix
                     ' of the "_Point" and "_Place" columns read below.
                     Dim voCoureurName As Object = xnodeChilds.Attributes("Name").Value
+                    If IsDBNull(voCoureur.Item(voCoureurName & "_Point")) Then Continue For
                     ' POUSSINS and MINIMES keep only the club's single lowest score per event
                     ' type. An empty value means no result has been recorded yet.
                     If voCoureur("Categorie") = "POUSSINS" Then
@@ -307,6 +308,8 @@ Module ModuleClassementClub
             indexElimine = 0
             pointElimine = 0
             nElimine = 0
+            dtCoureurPointPO.Clear()
+            dtCoureurPointPU.Clear()
 
             For Each xnodeChilds As Xml.XmlNode In voClub.ChildNodes
                 pointCoureurCategorie = 0
@@ -467,6 +470,7 @@ Module ModuleClassementClub
                         If indexElimine = 2 Then pointClubPourCompare += CInt(xmlSelect2.Attributes("PtsRetenu").Value)
                         ' The next group starts again from nothing.
                         pointElimine = 0 : nElimine = 0 : indexElimine = 0
+                        dtCoureurPointPO.Clear() : dtCoureurPointPU.Clear()
                     Else
                         ' This event is not the one that completes the group, so it is held back.
                         ' The first held event is kept in xmlSelect with its results copied to
