@@ -24,7 +24,7 @@ Module ModuleGeneFichiers
         ' Deletes every file in the output folder whose name contains "Resultat", so SaveAs and
         ' the PDF export do not meet an earlier file.
         For Each resultatFic As String In System.IO.Directory.GetFiles(FormMenuGENE.sGlobalDirectoryPathOUTFIC)
-            If resultatFic.Contains("Resultat") Then
+            If System.IO.Path.GetFileName(resultatFic).Contains("Resultat") Then
                 System.IO.File.Delete(resultatFic)
             End If
         Next
@@ -376,9 +376,9 @@ Module ModuleGeneFichiers
         System.Threading.Thread.Sleep(2000)
 
 
+        Dim conn As System.Data.OleDb.OleDbConnection = Nothing
         Try
             Dim xlconn As New System.Data.OleDb.OleDbCommand
-            Dim conn As System.Data.OleDb.OleDbConnection
             ' With HDR=Yes the first row is read as headers and columns without a header name are
             ' called F1, F2 and so on, so F3 is column C, the Dossard written when the sheets were
             ' filled.
@@ -590,6 +590,8 @@ Module ModuleGeneFichiers
             ' Any exception ends every remaining update; the message shows it and the layout pass
             ' below still runs on the file as written so far.
             MsgBox(ex.ToString)
+        Finally
+            If conn IsNot Nothing Then conn.Close()
         End Try
 
         ' Mise en page  ===========================================================================================
