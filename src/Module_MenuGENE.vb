@@ -2,6 +2,9 @@ Imports System.Runtime.InteropServices
 
 Module Module_MenuGENE
 
+    <DllImport("user32.dll")> Private Function GetWindowThreadProcessId(ByVal hWnd As IntPtr, ByRef lpdwProcessId As Integer) As Integer
+    End Function
+
     ' Point d'entree : la fenetre principale est l'instance par defaut FormMenuGENE
     Sub Main()
         Application.Run(My.Forms.FormMenuGENE)
@@ -86,6 +89,11 @@ Module Module_MenuGENE
             ' Ouverture du classeur à importer
             ' --------------------------------
             Dim MyExcel = New Microsoft.Office.Interop.Excel.Application
+            Dim nExcelPid As Integer = 0
+            GetWindowThreadProcessId(New IntPtr(MyExcel.Hwnd), nExcelPid)
+            Dim classeur As Microsoft.Office.Interop.Excel.Workbook = Nothing
+            Dim oWorksheet As Microsoft.Office.Interop.Excel.Worksheet = Nothing
+            Try
 
             ' Events are turned off so that opening the macro workbook does not run its event
             ' handlers, such as Workbook_Open.
@@ -93,9 +101,7 @@ Module Module_MenuGENE
 
             ' Ouverture du classeur à importer
             ' --------------------------------
-            Dim classeur = MyExcel.Workbooks.Open(oFileInfo.FullName)
-
-            Dim oWorksheet As Microsoft.Office.Interop.Excel.Worksheet
+            classeur = MyExcel.Workbooks.Open(oFileInfo.FullName)
 
             ' Boucle sur les résultats à importer
             ' ------------------------------------
@@ -137,6 +143,7 @@ Module Module_MenuGENE
                             Dim oXmlNode As Xml.XmlNode
                             ' Rows 1 and 2 hold headers, so riders start at row 3.
                             For r = 3 To nRowNb
+                                If oWorksheet.Range("A" & r).Value Is Nothing Then GoTo next_Coureur
                                 ' Recherche du coureur dans le fichier de données
                                 oXmlNode = xml.SelectSingleNode("/COUREURS/" & dictionaryCategory.Key & "/Coureur[@Dossard='" & oWorksheet.Range("A" & r).Value & "']")
 
@@ -389,10 +396,13 @@ next_Coureur:
             ' ATTENTION : veiller à bien libérer la mémoire !!! 
             ' Mot clef : ReleaseComObject()
             ' --------------------------------------------------
+            Finally
+            If classeur IsNot Nothing Then
             classeur.Saved = True
             ' The workbook is closed without saving. Saved = True avoids the save prompt, and the
             ' unprotected sheets are not written back.
             classeur.Close(False)
+            End If
             MyExcel.Quit()
 
             oWorksheet = Nothing
@@ -404,7 +414,8 @@ next_Coureur:
             MyExcel = Nothing
 
             ' libére la mémoire occupée par les objets Excel
-            Interaction.Shell("taskkill /F /IM Excel.exe")
+            Interaction.Shell("taskkill /F /PID " & nExcelPid)
+            End Try
 
 
             ' Import proprement dit des données

@@ -26,6 +26,8 @@ Namespace Global.Microsoft.Office.Interop.Excel
         Public Property EnableEvents As Boolean = True
         Public Property DisplayAlerts As Boolean = True
         Public ReadOnly Property Workbooks As New Workbooks
+        ''' <summary>The main window's handle: 0, as the stand-in runs in this process and opens no window.</summary>
+        Public ReadOnly Property Hwnd As Integer = 0
 
         Public Sub Quit()
         End Sub

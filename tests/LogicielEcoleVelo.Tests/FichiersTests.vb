@@ -77,9 +77,10 @@ Public Class SecoursTests
     <Fact>
     Public Sub LImportV2CopieLesTempsDesJeux()
         Importer("CheckBox_ROUTE_PO_JEUX")
-        ' V2 : JEUX in J (time), K L M (penalties), N (total), O (place)
+        ' V2 : JEUX in J (time), K L M (penalties), N (total), O (place); an empty last row, which Excel counts as used
         CreerXlsm(New Object() {1, "MARTIN", "Lea", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, "1:5,20", 1, 0, 0, "1:10,20", 1},
-                  New Object() {2, "DURAND", "Paul", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, "", "", "", "", "", "--"})
+                  New Object() {2, "DURAND", "Paul", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, "", "", "", "", "", "--"},
+                  New Object() {})
         Repondre("Yes", "Oui")
         LogicielEcoleVelo.ImportLogicielExcel(True)
 
