@@ -192,6 +192,7 @@ Public Class PrintClassementClub
         ' Blocks until the preview is closed. The form then closes itself, which fires FormClosing
         ' and gives the menu back.
         printPreview.ShowDialog()
+        printPreview.Dispose()
 
         ' Sur l'action close du form
         BeginInvoke(New MethodInvoker(AddressOf Close))          ' Mono : Close pendant Load est sans effet
@@ -376,7 +377,7 @@ Public Class PrintClassementClub
                 ' Draw rectangle at position
                 rectGrid = New Drawing.Rectangle(rowX, rowY, Me.DataGridViewReport.Columns(col).Width, Me.DataGridViewReport.ColumnHeadersHeight)
                 ' Fill with colour first
-                e.Graphics.FillRectangle(New SolidBrush(SystemColors.ControlLight), rectGrid)
+                e.Graphics.FillRectangle(SystemBrushes.ControlLight, rectGrid)
                 ' Draw borders
                 e.Graphics.DrawRectangle(Pens.Black, rectGrid)
                 ' Print the cell contents
@@ -436,6 +437,7 @@ Public Class PrintClassementClub
                 ' Move rowY to keep rows lined up
                 rowY += Me.DataGridViewReport.Rows(rows).Height
             Next
+            b.Dispose()
 
             '    -------------------
 
