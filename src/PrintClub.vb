@@ -428,7 +428,7 @@ Public Class PrintClub
                 End If
             End If
         Next col
-        ' Width of the columns on the last horizontal page; PrintPage uses it to centre the table.
+        ' Width of the columns on the last horizontal page; PrintPage recomputes it for each page it draws.
         ' With a single page across it is the whole table width.
         Me.iLongueurWith = currentWidth
         ' Keys of the first band run from 0 without gaps, so the largest plus one is the number of
@@ -508,6 +508,10 @@ Public Class PrintClub
 
         'Beyond page one, page two..
         For i As Integer = startPage To pages.Count - 1
+            Me.iLongueurWith = 0
+            For column As Integer = pages(i).startCol To pages(i).startCol + pages(i).columns - 1
+                Me.iLongueurWith += Me.DataGridViewReport.Columns(column).Width
+            Next
             'First determine the x coordinate, this is offset (centering) 
             currentX = CInt((totalWidth - 5 - Me.iLongueurWith) / 2) 'Acts as a resetter to line up the columns.
             currentY = titleRect.Bottom
@@ -515,7 +519,7 @@ Public Class PrintClub
             For column As Integer = pages(i).startCol To pages(i).startCol + pages(i).columns - 1
                 printableArea = New Rectangle(currentX, currentY, Me.DataGridViewReport.Columns(column).Width, Me.DataGridViewReport.ColumnHeadersHeight)
                 'fill the backcolor
-                e.Graphics.FillRectangle(New SolidBrush(SystemColors.ControlLight), printableArea)
+                e.Graphics.FillRectangle(SystemBrushes.ControlLight, printableArea)
                 'draw the borders
                 e.Graphics.DrawRectangle(Pens.Black, printableArea)
                 'Draw the text.
@@ -524,6 +528,7 @@ Public Class PrintClub
             Next
 
             currentY = titleRect.Bottom + Me.DataGridViewReport.ColumnHeadersHeight
+            Dim normalFont As Font = Me.DataGridViewReport.Font
             Dim pinkBrush As New SolidBrush(Color.Pink)
             'Print each visible row.
             For row As Integer = pages(i).startRow To pages(i).startRow + pages(i).rows - 1
@@ -554,6 +559,8 @@ Public Class PrintClub
                 Next
                 currentY += Me.DataGridViewReport.Rows(row).Height
             Next
+            Me.DataGridViewReport.Font = normalFont
+            pinkBrush.Dispose()
             ' Each call draws exactly one page and returns; HasMorePages asks for another call. On
             ' the last page startPage goes back to 0, so the next preview or print run starts from
             ' page 0 again.
