@@ -159,6 +159,7 @@ Public Class PrintEmargement
         pd.PrintPreviewControl.Zoom = 1
 
         pd.ShowDialog()
+        pd.Dispose()
 
         ' ShowDialog blocks until the preview is closed. Closing the form then re-enables the
         ' menu.
@@ -370,8 +371,7 @@ Public Class PrintEmargement
                     DataGridViewReport.Columns(x).Width, _
                     DataGridViewReport.ColumnHeadersHeight)
 
-                e.Graphics.FillRectangle(New SolidBrush( _
-                    System.Drawing.SystemColors.ControlLight), rowCollection)
+                e.Graphics.FillRectangle(System.Drawing.SystemBrushes.ControlLight, rowCollection)
                 e.Graphics.DrawRectangle(Pens.Black, rowCollection)
 
                 'See DrawString doc for best config
