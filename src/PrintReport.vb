@@ -228,6 +228,7 @@ Public Class PrintReport
         ppv.PrintPreviewControl.Zoom = 1
 
         ppv.ShowDialog()
+        ppv.Dispose()
     End Sub
 
 
@@ -256,16 +257,16 @@ Public Class PrintReport
 
         ' The overall ranking prints landscape with the wider area, and the other reports print
         ' portrait. The height budget leaves room for the title band drawn on every page. That
-        ' band's height comes from LabelEtat (46 in the designer, so 1170 - 46 = 1124 in
-        ' portrait).
+        ' band's height comes from LabelEtat and it sits 20 pixels down (46 in the designer, so
+        ' 1170 - 20 - 46 = 1104 in portrait).
         If locVariable = "CLASS-IND" Then
             PrintDocument1.DefaultPageSettings.Landscape = True
             maxWidth = 1170
-            maxHeight = 830 - LabelEtat.Height
+            maxHeight = 830 - 20 - LabelEtat.Height
         Else
             PrintDocument1.DefaultPageSettings.Landscape = False
             maxWidth = 830
-            maxHeight = 1170 - LabelEtat.Height
+            maxHeight = 1170 - 20 - LabelEtat.Height
         End If
 
         currPage = 0
@@ -308,8 +309,8 @@ Public Class PrintReport
             End If
         Next
 
-        ' After the loop currWidth holds only the width of the last column block. With a single
-        ' page across, that is the whole table width, which PrintPage uses to centre the table.
+        ' After the loop currWidth holds only the width of the last column block. PrintPage
+        ' recomputes the width of each page's column block to centre it.
         Me.iLongueurWith = currWidth
         ' Keys are contiguous from 0 here, so Max + 1 is the number of pages across.
         maxPagesWide = pages.Keys.Max + 1
@@ -414,13 +415,14 @@ Public Class PrintReport
 
             ' Centres the table horizontally. With maxWidth 830 and a table 500 wide, x = (830 +
             ' 20 - 500) / 2 = 175; the Integer assignment rounds the result.
+            Me.iLongueurWith = Enumerable.Range(Me.pages(currPage).startCol, Me.pages(currPage).columns).Sum(Function(i) DataGridViewReport.Columns(i).Width)
             x = (maxWidth + 20 - Me.iLongueurWith) / 2
             y = rect.Bottom
             Dim currCol As Integer
             For currCol = Me.pages(currPage).startCol To Me.pages(currPage).startCol + Me.pages(currPage).columns - 1
                 r = New Rectangle(x, y, DataGridViewReport.Columns(currCol).Width, Me.DataGridViewReport.ColumnHeadersHeight)
 
-                e.Graphics.FillRectangle(New SolidBrush(SystemColors.ControlLight), r)
+                e.Graphics.FillRectangle(SystemBrushes.ControlLight, r)
 
                 e.Graphics.DrawRectangle(Pens.Black, r)
 
@@ -462,6 +464,7 @@ Public Class PrintReport
                 y += DataGridViewReport.Rows(currRow).Height
 
             Next
+            backBr.Dispose()
 
             ' Only one page is drawn per call. HasMorePages asks for another call, which resumes
             ' at startPage.
