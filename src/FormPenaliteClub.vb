@@ -150,7 +150,7 @@ Public Class FormPenaliteClub
             ' after loading and no longer follows the file order. Duplicate names all resolve to
             ' the first matching node.
             Dim NodeXML As Xml.XmlNode = XmlDoc.SelectSingleNode("//CLUBS/Club[@Name=" & ChaineXPath(CStr(DataGridViewClub.Rows(i).Cells(0).Value)) & "]")
-            NodeXML.Attributes("PointArbitre").Value = DataGridViewClub.Rows(i).Cells(2).Value
+            NodeXML.Attributes("PointArbitre").Value = Convert.ToString(DataGridViewClub.Rows(i).Cells(2).Value)
         Next
         XmlDoc.Save(PathXml)
 
