@@ -76,6 +76,10 @@ Public Class FormQCM
         FormCoursePoint.Activate()
     End Sub
 
+    Private Sub FormQCM_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        ReleaseBackgroundImage(ButtonExit, ButtonPrecedant, ButtonSuivant)
+    End Sub
+
 
     Private Sub RichTextBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RichTextBox.Click
         If Not IsSel Then
@@ -106,7 +110,7 @@ Public Class FormQCM
         End If
 
         'Test si c'est de 0 à 99
-        If (CInt(RichTextBox.Text) >= 0 And CInt(RichTextBox.Text) <= 99) Then
+        If (Math.Round(CDbl(RichTextBox.Text)) >= 0 And Math.Round(CDbl(RichTextBox.Text)) <= 99) Then
             ' CInt rounds the accepted value, and the text is rewritten as that whole number: "07"
             ' becomes "7", "3.6" becomes "4", and "2.5" becomes "2" because halves round to even.
             RichTextBox.Text = Format(CInt(RichTextBox.Text), "0")
