@@ -93,6 +93,11 @@ Public Class FormCyclo
         FormCourseChrono.Activate()
     End Sub
 
+    'Libération des images de fond chargées à l'ouverture
+    Private Sub FormCyclo_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+        ReleaseBackgroundImage(ButtonExit, ButtonPrecedant, ButtonSuivant)
+    End Sub
+
 #End Region
 
 #Region "<Saisie des temps dans la classe course>--------------------------------------------------------------"
@@ -128,7 +133,7 @@ Public Class FormCyclo
             RichTextBoxMM.Select()
         Else
             'Vérification si valeur correcte dans le doamine de temps
-            If (CInt(RichTextBoxMM.Text) >= 0 And CInt(RichTextBoxMM.Text) <= 59) Then
+            If (Math.Round(CDbl(RichTextBoxMM.Text)) >= 0 And Math.Round(CDbl(RichTextBoxMM.Text)) <= 59) Then
                 'Formatage à deux chiffres de la valeur
                 RichTextBoxMM.Text = Format(CInt(RichTextBoxMM.Text), "00")
                 ' Le centrage est réappliqué au texte qui vient d'être réécrit.
@@ -167,7 +172,7 @@ Public Class FormCyclo
             RichTextBoxSS.Select()
         Else
             'Vérification si valeur correcte dans le doamine de temps
-            If (CInt(RichTextBoxSS.Text) >= 0 And CInt(RichTextBoxSS.Text) <= 59) Then
+            If (Math.Round(CDbl(RichTextBoxSS.Text)) >= 0 And Math.Round(CDbl(RichTextBoxSS.Text)) <= 59) Then
                 'Formatage à deux chiffres de la valeur
                 RichTextBoxSS.Text = Format(CInt(RichTextBoxSS.Text), "00")
                 RichTextBoxSS.SelectionAlignment = HorizontalAlignment.Center
@@ -205,7 +210,7 @@ Public Class FormCyclo
             RichTextBoxCCC.Select()
         Else
             'Vérification si valeur correcte dans le doamine de temps
-            If (CInt(RichTextBoxCCC.Text) >= 0 And CInt(RichTextBoxCCC.Text) <= 999) Then
+            If (Math.Round(CDbl(RichTextBoxCCC.Text)) >= 0 And Math.Round(CDbl(RichTextBoxCCC.Text)) <= 999) Then
                 'Formatage à trois chiffres de la valeur
                 RichTextBoxCCC.Text = Format(CInt(RichTextBoxCCC.Text), "000")
                 RichTextBoxCCC.SelectionAlignment = HorizontalAlignment.Center
