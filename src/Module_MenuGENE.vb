@@ -497,6 +497,7 @@ next_oFichier:
         pd.StartPosition = FormStartPosition.CenterScreen
         pd.ClientSize = New System.Drawing.Size(800, 600)
         pd.ShowDialog()
+        pd.Dispose()
     End Sub
 
     ''' <summary>
@@ -524,10 +525,14 @@ next_oFichier:
             For Each oColonne As DataGridViewColumn In oGrille.Columns
                 Dim rCellule As New RectangleF(x, y, CSng(oColonne.Width * dEchelle), iHauteur)
                 If iRow = -1 Then
-                    e.Graphics.FillRectangle(New SolidBrush(SystemColors.ControlLight), rCellule)
+                    e.Graphics.FillRectangle(SystemBrushes.ControlLight, rCellule)
                     e.Graphics.DrawString(oColonne.HeaderText, oFont, Brushes.Black, rCellule, format)
                 Else
-                    If oGrille.Rows(iRow).DefaultCellStyle.BackColor <> Color.Empty Then e.Graphics.FillRectangle(New SolidBrush(oGrille.Rows(iRow).DefaultCellStyle.BackColor), rCellule)
+                    If oGrille.Rows(iRow).DefaultCellStyle.BackColor <> Color.Empty Then
+                        Using oFond As New SolidBrush(oGrille.Rows(iRow).DefaultCellStyle.BackColor)
+                            e.Graphics.FillRectangle(oFond, rCellule)
+                        End Using
+                    End If
                     e.Graphics.DrawString(CStr(oGrille.Rows(iRow).Cells(oColonne.Index).Value), oFont, Brushes.Black, rCellule, format)
                 End If
                 e.Graphics.DrawRectangle(Pens.Black, rCellule.X, rCellule.Y, rCellule.Width, rCellule.Height)

@@ -152,6 +152,7 @@ Public Class PrintClassementClubDetail
         PrintPreview.PrintPreviewControl.Zoom = 1.0
         ' Modal. The PrintDocument events run while the preview is open and when printing from it.
         PrintPreview.ShowDialog()
+        PrintPreview.Dispose()
 
         ' The form only exists to build the report, so it closes once the preview is dismissed.
         BeginInvoke(New MethodInvoker(AddressOf Close))          ' Mono : Close pendant Load est sans effet
@@ -323,7 +324,7 @@ Public Class PrintClassementClubDetail
                         For col = 0 To dgv.Columns.Count - 1
                             ' Dessine
                             rect = New Rectangle(xpos, ypos, dgv.Columns(col).Width, dgv.ColumnHeadersHeight)
-                            e.Graphics.FillRectangle(New SolidBrush(SystemColors.ControlLight), rect)
+                            e.Graphics.FillRectangle(SystemBrushes.ControlLight, rect)
                             e.Graphics.DrawRectangle(Pens.Black, rect)
                             e.Graphics.DrawString(dgv.Columns(col).HeaderCell.Value.ToString(), dgv.Font, Brushes.Black, rect, fmtHead)
                             xpos = xpos + dgv.Columns(col).Width

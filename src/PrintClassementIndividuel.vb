@@ -721,6 +721,7 @@ Public Class PrintClassementIndividuel
         ' Zoom 1 shows the page at 100%.
         PrintPreviewDialog1.PrintPreviewControl.Zoom = 1
         PrintPreviewDialog1.ShowDialog()
+        PrintPreviewDialog1.Dispose()
         ' Closing here runs FormClosing, which re-enables the main menu.
         BeginInvoke(New MethodInvoker(AddressOf Close))          ' Mono : Close pendant Load est sans effet
 
@@ -942,7 +943,7 @@ Public Class PrintClassementIndividuel
                 ' space over the base columns stays blank.
                 If DataGridViewReportHeader.Columns(columnPageCurrent).Name = "Libelle" Then
                 Else
-                    e.Graphics.FillRectangle(New SolidBrush(SystemColors.ControlLight), r)
+                    e.Graphics.FillRectangle(SystemBrushes.ControlLight, r)
                     e.Graphics.DrawRectangle(Pens.Black, r)
                 End If
 
@@ -962,7 +963,7 @@ Public Class PrintClassementIndividuel
             For column As Integer = pages(i).startCol To pages(i).startCol + pages(i).columns - 1
 
                 r = New Rectangle(xBound, yBound, Me.DataGridViewReport.Columns(column).Width, Me.DataGridViewReport.ColumnHeadersHeight)
-                e.Graphics.FillRectangle(New SolidBrush(SystemColors.ControlLight), r)
+                e.Graphics.FillRectangle(SystemBrushes.ControlLight, r)
                 e.Graphics.DrawRectangle(Pens.Black, r)
                 e.Graphics.DrawString(DataGridViewReport.Columns(column).HeaderCell.Value.ToString, Me.DataGridViewReport.Font, Brushes.Black, r, textFormat)
                 xBound += Me.DataGridViewReport.Columns(column).Width

@@ -374,6 +374,7 @@ Public Class PrintClub
         ppd.PrintPreviewControl.Zoom = 1.0
         ' The preview is modal; once it is closed the form closes itself, which runs FormClosing.
         ppd.ShowDialog()
+        ppd.Dispose()
         BeginInvoke(New MethodInvoker(AddressOf Close))          ' Mono : Close pendant Load est sans effet
     End Sub
 

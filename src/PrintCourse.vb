@@ -487,6 +487,7 @@ Public Class PrintCourse
 
         'Open print preview dialog box
         printPV.ShowDialog()
+        printPV.Dispose()
         ' Closing raises FormClosing, which enables the main menu again.
         BeginInvoke(New MethodInvoker(AddressOf Close))          ' Mono : Close pendant Load est sans effet
     End Sub
@@ -675,7 +676,7 @@ Public Class PrintCourse
             For i As Integer = pages.Item(Index2).startCol To pages.Item(Index2).startCol + pages.Item(Index2).columns - 1
                 'width of rectangle based on column width and height based on header height
                 srect = New Rectangle(srectStartX, srectStartY, DataGridViewReport.Columns(i).Width, DataGridViewReport.ColumnHeadersHeight)
-                e.Graphics.FillRectangle(New SolidBrush(Drawing.SystemColors.ControlLight), srect)
+                e.Graphics.FillRectangle(Drawing.SystemBrushes.ControlLight, srect)
                 e.Graphics.DrawRectangle(Pens.Black, srect)
                 ' Printed text uses the grid's Font, not the 14 and 12 pixel header and row fonts
                 ' set in the load handler.
