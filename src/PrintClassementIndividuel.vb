@@ -804,8 +804,8 @@ Public Class PrintClassementIndividuel
 
         Next
 
-        ' This is the width of the last column group only. PrintPage centers every page on it;
-        ' when all columns fit on one page it equals the full grid width.
+        ' This is the width of the last column group only; PrintPage recomputes it for each page
+        ' it draws.
         Me.iLongueurWith = currentPageWidth
 
         ' Get the maximum number of pages needed to print across the paper
@@ -930,8 +930,10 @@ Public Class PrintClassementIndividuel
 
         For i As Integer = pageNumber To pages.Count - 1 ' For every A4 page that has to be printed
 
-            ' Centers on iLongueurWith. Example: a 1000 wide grid gives (1170 - 5 - 1000) / 2 =
-            ' 82.5, stored as 82 because the Integer conversion rounds halves to even.
+            ' Centers on the width of this page's columns. Example: a 1000 wide grid gives (1170 -
+            ' 5 - 1000) / 2 = 82.5, stored as 82 because the Integer conversion rounds halves to
+            ' even.
+            Me.iLongueurWith = Enumerable.Range(pages(i).startCol, pages(i).columns).Sum(Function(c) Me.DataGridViewReport.Columns(c).Width)
             xBound = (X - 5 - Me.iLongueurWith) / 2
             yBound = textbox.Bottom
 
