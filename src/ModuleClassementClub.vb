@@ -270,9 +270,9 @@ Module ModuleClassementClub
 
         Dim voNbEquipeComplete As Integer = 0
         Dim pointClubPourCompare As Integer = 0
-        Dim pointClubPO As Integer = 0
-        Dim pointClubPU As Integer = 0
-        Dim pointClubBE As Integer = 0
+        Dim nbPlaceDe1 As Integer = 0
+        Dim nbPlaceDe2 As Integer = 0
+        Dim nbPlaceDe3 As Integer = 0
         Dim pointCoureurCategorie As Integer = 0
         Dim pointCoureur As Integer = 0
         Dim pointECompCoureurCategorie As Integer = 0
@@ -285,12 +285,12 @@ Module ModuleClassementClub
         dtCoureurPoint.Columns.Add("Categorie", GetType(String))
         dtCoureurPoint.Columns.Add("Place", GetType(Integer))
 
-        Dim dtCoureurPointPO As New DataTable
-        dtCoureurPointPO.Columns.Add("Categorie", GetType(String))
-        dtCoureurPointPO.Columns.Add("Place", GetType(Integer))
-        Dim dtCoureurPointPU As New DataTable
-        dtCoureurPointPU.Columns.Add("Categorie", GetType(String))
-        dtCoureurPointPU.Columns.Add("Place", GetType(Integer))
+        Dim dtCoureurPointRetenu1 As New DataTable
+        dtCoureurPointRetenu1.Columns.Add("Categorie", GetType(String))
+        dtCoureurPointRetenu1.Columns.Add("Place", GetType(Integer))
+        Dim dtCoureurPointRetenu2 As New DataTable
+        dtCoureurPointRetenu2.Columns.Add("Categorie", GetType(String))
+        dtCoureurPointRetenu2.Columns.Add("Place", GetType(Integer))
 
         Dim dtClubs As New DataTable
         dtClubs.Columns.Add("Club", GetType(String))
@@ -302,14 +302,14 @@ Module ModuleClassementClub
 
         For Each voClub As Xml.XmlNode In xmlLstClubs.SelectNodes("//CLUBS/Club")
             pointClubPourCompare = 0
-            pointClubPO = 0
-            pointClubPU = 0
-            pointClubBE = 0
+            nbPlaceDe1 = 0
+            nbPlaceDe2 = 0
+            nbPlaceDe3 = 0
             indexElimine = 0
             pointElimine = 0
             nElimine = 0
-            dtCoureurPointPO.Clear()
-            dtCoureurPointPU.Clear()
+            dtCoureurPointRetenu1.Clear()
+            dtCoureurPointRetenu2.Clear()
 
             For Each xnodeChilds As Xml.XmlNode In voClub.ChildNodes
                 pointCoureurCategorie = 0
@@ -325,12 +325,12 @@ Module ModuleClassementClub
                         dtCoureurPoint.Rows.Add("PO", CInt(xnodeChilds.Attributes("PtsPO").Value))
                         pointCoureur += CInt(xnodeChilds.Attributes("PtsPO").Value)
                         pointECompCoureurCategorie += 1
-                        ' Despite their names, pointClubPO, pointClubPU and pointClubBE count a
-                        ' club's 1st, 2nd and 3rd places across all slots. They feed PlaceDe1,
-                        ' PlaceDe2 and PlaceDe3 as tie-breakers.
-                        If CInt(xnodeChilds.Attributes("PlacePO").Value) = 1 Then pointClubPO += 1
-                        If CInt(xnodeChilds.Attributes("PlacePO").Value) = 2 Then pointClubPU += 1
-                        If CInt(xnodeChilds.Attributes("PlacePO").Value) = 3 Then pointClubBE += 1
+                        ' nbPlaceDe1, nbPlaceDe2 and nbPlaceDe3 count a club's 1st, 2nd and 3rd
+                        ' places across all slots. They feed PlaceDe1, PlaceDe2 and PlaceDe3 as
+                        ' tie-breakers.
+                        If CInt(xnodeChilds.Attributes("PlacePO").Value) = 1 Then nbPlaceDe1 += 1
+                        If CInt(xnodeChilds.Attributes("PlacePO").Value) = 2 Then nbPlaceDe2 += 1
+                        If CInt(xnodeChilds.Attributes("PlacePO").Value) = 3 Then nbPlaceDe3 += 1
                     End If
                 End If
                 If xnodeChilds.Attributes("PlacePU1") IsNot Nothing Then
@@ -339,9 +339,9 @@ Module ModuleClassementClub
                         dtCoureurPoint.Rows.Add("PU1", CInt(xnodeChilds.Attributes("PtsPU1").Value))
                         pointCoureur += CInt(xnodeChilds.Attributes("PtsPU1").Value)
                         pointECompCoureurCategorie += 1
-                        If CInt(xnodeChilds.Attributes("PlacePU1").Value) = 1 Then pointClubPO += 1
-                        If CInt(xnodeChilds.Attributes("PlacePU1").Value) = 2 Then pointClubPU += 1
-                        If CInt(xnodeChilds.Attributes("PlacePU1").Value) = 3 Then pointClubBE += 1
+                        If CInt(xnodeChilds.Attributes("PlacePU1").Value) = 1 Then nbPlaceDe1 += 1
+                        If CInt(xnodeChilds.Attributes("PlacePU1").Value) = 2 Then nbPlaceDe2 += 1
+                        If CInt(xnodeChilds.Attributes("PlacePU1").Value) = 3 Then nbPlaceDe3 += 1
                     End If
                 End If
                 If xnodeChilds.Attributes("PlacePU2") IsNot Nothing Then
@@ -350,9 +350,9 @@ Module ModuleClassementClub
                         dtCoureurPoint.Rows.Add("PU2", CInt(xnodeChilds.Attributes("PtsPU2").Value))
                         pointCoureur += CInt(xnodeChilds.Attributes("PtsPU2").Value)
                         pointECompCoureurCategorie += 1
-                        If CInt(xnodeChilds.Attributes("PlacePU2").Value) = 1 Then pointClubPO += 1
-                        If CInt(xnodeChilds.Attributes("PlacePU2").Value) = 2 Then pointClubPU += 1
-                        If CInt(xnodeChilds.Attributes("PlacePU2").Value) = 3 Then pointClubBE += 1
+                        If CInt(xnodeChilds.Attributes("PlacePU2").Value) = 1 Then nbPlaceDe1 += 1
+                        If CInt(xnodeChilds.Attributes("PlacePU2").Value) = 2 Then nbPlaceDe2 += 1
+                        If CInt(xnodeChilds.Attributes("PlacePU2").Value) = 3 Then nbPlaceDe3 += 1
                     End If
                 End If
                 If xnodeChilds.Attributes("PlaceBE1") IsNot Nothing Then
@@ -361,9 +361,9 @@ Module ModuleClassementClub
                         dtCoureurPoint.Rows.Add("BE1", CInt(xnodeChilds.Attributes("PtsBE1").Value))
                         pointCoureur += CInt(xnodeChilds.Attributes("PtsBE1").Value)
                         pointECompCoureurCategorie += 1
-                        If CInt(xnodeChilds.Attributes("PlaceBE1").Value) = 1 Then pointClubPO += 1
-                        If CInt(xnodeChilds.Attributes("PlaceBE1").Value) = 2 Then pointClubPU += 1
-                        If CInt(xnodeChilds.Attributes("PlaceBE1").Value) = 3 Then pointClubBE += 1
+                        If CInt(xnodeChilds.Attributes("PlaceBE1").Value) = 1 Then nbPlaceDe1 += 1
+                        If CInt(xnodeChilds.Attributes("PlaceBE1").Value) = 2 Then nbPlaceDe2 += 1
+                        If CInt(xnodeChilds.Attributes("PlaceBE1").Value) = 3 Then nbPlaceDe3 += 1
                     End If
                 End If
                 If xnodeChilds.Attributes("PlaceBE2") IsNot Nothing Then
@@ -372,9 +372,9 @@ Module ModuleClassementClub
                         dtCoureurPoint.Rows.Add("BE2", CInt(xnodeChilds.Attributes("PtsBE2").Value))
                         pointCoureur += CInt(xnodeChilds.Attributes("PtsBE2").Value)
                         pointECompCoureurCategorie += 1
-                        If CInt(xnodeChilds.Attributes("PlaceBE2").Value) = 1 Then pointClubPO += 1
-                        If CInt(xnodeChilds.Attributes("PlaceBE2").Value) = 2 Then pointClubPU += 1
-                        If CInt(xnodeChilds.Attributes("PlaceBE2").Value) = 3 Then pointClubBE += 1
+                        If CInt(xnodeChilds.Attributes("PlaceBE2").Value) = 1 Then nbPlaceDe1 += 1
+                        If CInt(xnodeChilds.Attributes("PlaceBE2").Value) = 2 Then nbPlaceDe2 += 1
+                        If CInt(xnodeChilds.Attributes("PlaceBE2").Value) = 3 Then nbPlaceDe3 += 1
                     End If
                 End If
                 If xnodeChilds.Attributes("PlaceMI") IsNot Nothing Then
@@ -383,9 +383,9 @@ Module ModuleClassementClub
                         dtCoureurPoint.Rows.Add("MI", CInt(xnodeChilds.Attributes("PtsMI").Value))
                         pointCoureur += CInt(xnodeChilds.Attributes("PtsMI").Value)
                         pointECompCoureurCategorie += 1
-                        If CInt(xnodeChilds.Attributes("PlaceMI").Value) = 1 Then pointClubPO += 1
-                        If CInt(xnodeChilds.Attributes("PlaceMI").Value) = 2 Then pointClubPU += 1
-                        If CInt(xnodeChilds.Attributes("PlaceMI").Value) = 3 Then pointClubBE += 1
+                        If CInt(xnodeChilds.Attributes("PlaceMI").Value) = 1 Then nbPlaceDe1 += 1
+                        If CInt(xnodeChilds.Attributes("PlaceMI").Value) = 2 Then nbPlaceDe2 += 1
+                        If CInt(xnodeChilds.Attributes("PlaceMI").Value) = 3 Then nbPlaceDe3 += 1
                     End If
                 End If
 
@@ -423,38 +423,38 @@ Module ModuleClassementClub
                                 Exit For
                             Next
 
-                            dtCoureurPointPO.DefaultView.Sort = "Place DESC"
-                            Dim VariablobidonPO As Integer = 0
-                            For Each rowv As System.Data.DataRowView In dtCoureurPointPO.DefaultView
-                                VariablobidonPO = rowv("Place")
+                            dtCoureurPointRetenu1.DefaultView.Sort = "Place DESC"
+                            Dim grandValeurRetenu1 As Integer = 0
+                            For Each rowv As System.Data.DataRowView In dtCoureurPointRetenu1.DefaultView
+                                grandValeurRetenu1 = rowv("Place")
                                 Exit For
                             Next
-                            dtCoureurPointPU.DefaultView.Sort = "Place DESC"
-                            Dim VariablobidonPU As Integer = 0
-                            For Each rowv As System.Data.DataRowView In dtCoureurPointPU.DefaultView
-                                VariablobidonPU = rowv("Place")
+                            dtCoureurPointRetenu2.DefaultView.Sort = "Place DESC"
+                            Dim grandValeurRetenu2 As Integer = 0
+                            For Each rowv As System.Data.DataRowView In dtCoureurPointRetenu2.DefaultView
+                                grandValeurRetenu2 = rowv("Place")
                                 Exit For
                             Next
                             ' Finds which event in the group holds the single worst result. With
                             ' >=, a tie drops it from the current event first, then from the first
                             ' held event. When the worst belongs to a held event, that event's
                             ' PtsRetenu is reduced and the current event keeps its full sum.
-                            If grandValeurDeLaCase >= VariablobidonPO Then
-                                If grandValeurDeLaCase >= VariablobidonPU Then
+                            If grandValeurDeLaCase >= grandValeurRetenu1 Then
+                                If grandValeurDeLaCase >= grandValeurRetenu2 Then
                                     pointCoureurCategorie = pointCoureur - grandValeurDeLaCase
                                     xnodeChilds.Attributes("PtsRetenu").Value = pointCoureurCategorie
                                 Else
-                                    pointCoureurCategorie = CInt(xmlSelect2.Attributes("PtsRetenu").Value) - VariablobidonPU
+                                    pointCoureurCategorie = CInt(xmlSelect2.Attributes("PtsRetenu").Value) - grandValeurRetenu2
                                     xmlSelect2.Attributes("PtsRetenu").Value = pointCoureurCategorie
                                     pointCoureurCategorie = pointCoureur
                                 End If
                             Else
-                                If VariablobidonPO >= VariablobidonPU Then
-                                    pointCoureurCategorie = CInt(xmlSelect.Attributes("PtsRetenu").Value) - VariablobidonPO
+                                If grandValeurRetenu1 >= grandValeurRetenu2 Then
+                                    pointCoureurCategorie = CInt(xmlSelect.Attributes("PtsRetenu").Value) - grandValeurRetenu1
                                     xmlSelect.Attributes("PtsRetenu").Value = pointCoureurCategorie
                                     pointCoureurCategorie = pointCoureur
                                 Else
-                                    pointCoureurCategorie = CInt(xmlSelect2.Attributes("PtsRetenu").Value) - VariablobidonPU
+                                    pointCoureurCategorie = CInt(xmlSelect2.Attributes("PtsRetenu").Value) - grandValeurRetenu2
                                     xmlSelect2.Attributes("PtsRetenu").Value = pointCoureurCategorie
                                     pointCoureurCategorie = pointCoureur
                                 End If
@@ -470,19 +470,19 @@ Module ModuleClassementClub
                         If indexElimine = 2 Then pointClubPourCompare += CInt(xmlSelect2.Attributes("PtsRetenu").Value)
                         ' The next group starts again from nothing.
                         pointElimine = 0 : nElimine = 0 : indexElimine = 0
-                        dtCoureurPointPO.Clear() : dtCoureurPointPU.Clear()
+                        dtCoureurPointRetenu1.Clear() : dtCoureurPointRetenu2.Clear()
                     Else
                         ' This event is not the one that completes the group, so it is held back.
                         ' The first held event is kept in xmlSelect with its results copied to
-                        ' dtCoureurPointPO, the second in xmlSelect2 with dtCoureurPointPU. Its
-                        ' points are not added to pointClubPourCompare here; they are added when
-                        ' the group completes.
+                        ' dtCoureurPointRetenu1, the second in xmlSelect2 with
+                        ' dtCoureurPointRetenu2. Its points are not added to pointClubPourCompare
+                        ' here; they are added when the group completes.
                         If indexElimine = 0 Then
                             xmlSelect = xnodeChilds   'chemin vers le point minimun pour déclaré le club eliminer
-                            dtCoureurPointPO = dtCoureurPoint.Copy
+                            dtCoureurPointRetenu1 = dtCoureurPoint.Copy
                         Else
                             xmlSelect2 = xnodeChilds   'chemin vers le point minimun pour déclaré le club eliminer
-                            dtCoureurPointPU = dtCoureurPoint.Copy
+                            dtCoureurPointRetenu2 = dtCoureurPoint.Copy
                         End If
                         indexElimine = indexElimine + 1
                         pointCoureurCategorie = pointCoureur
@@ -508,7 +508,7 @@ Module ModuleClassementClub
                 voNbEquipeComplete = CInt(voClub.Attributes("EquipeComplete").Value)
             End If
             ' Rows are added in file order. Order only matters after the sort below.
-            dtClubs.Rows.Add(voClub.Attributes("Name").Value, voNbEquipeComplete, CInt(voClub.Attributes("Point").Value), pointClubPO, pointClubPU, pointClubBE)
+            dtClubs.Rows.Add(voClub.Attributes("Name").Value, voNbEquipeComplete, CInt(voClub.Attributes("Point").Value), nbPlaceDe1, nbPlaceDe2, nbPlaceDe3)
         Next
         xmlLstClubs.Save(xpathLstCLubs)
 
