@@ -392,8 +392,6 @@ Public Class PrintClassementClub
             '    -------------------
 
             Dim earlierRow, currentPageRow, nextPageRow As pageDetails
-            Dim b As SolidBrush
-            b = New SolidBrush(Color.Pink)
             earlierRow = pages(coords)
             currentPageRow = pages(coords)
             nextPageRow = pages(coords)
@@ -437,7 +435,6 @@ Public Class PrintClassementClub
                 ' Move rowY to keep rows lined up
                 rowY += Me.DataGridViewReport.Rows(rows).Height
             Next
-            b.Dispose()
 
             '    -------------------
 

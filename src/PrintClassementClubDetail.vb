@@ -287,7 +287,6 @@ Public Class PrintClassementClubDetail
         ' --------------------------------------------------------------------------------------------
         Dim rect As New Rectangle()
         Dim bounds As New Rectangle()
-        Dim brush As SolidBrush
         iCntCheck = 0
         Dim xpos As Integer = 0
         Dim ypos As Integer = rectHead.Bottom
@@ -333,7 +332,6 @@ Public Class PrintClassementClubDetail
                     End If
 
                     If dgv.Name Like "DataGridViewReportLigne*" Or dgv.Name Like "DataGridViewReportClub*" Or (dgv.Name Like "DataGridViewReportArbitre*" And FormMenuGENE.bArbitrage) Then
-                        brush = New SolidBrush(Color.Pink)
                         For row = 0 To dgv.Rows.Count - 1
                             Dim sumRowTotal As Integer
                             xpos = CType((iWidth - 5 - iLongueurWith) / 2, Integer)

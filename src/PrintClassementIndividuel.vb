@@ -918,7 +918,6 @@ Public Class PrintClassementIndividuel
         Dim yBound As Integer = 0
 
         Dim r As New Rectangle(xBound, yBound, Me.DataGridViewReport.RowHeadersWidth, Me.DataGridViewReportHeader.ColumnHeadersHeight)
-        Dim brush As SolidBrush
 
 
         ' Static keeps the next page index between PrintPage calls. Each call prints one page and
@@ -976,7 +975,6 @@ Public Class PrintClassementIndividuel
 
             'Remplir les données
 
-            brush = New SolidBrush(Color.Pink)
 
             For rowPageCurrent = pages(i).startRow To pages(i).startRow + pages(i).rows - 1
 

@@ -530,7 +530,6 @@ Public Class PrintClub
 
             currentY = titleRect.Bottom + Me.DataGridViewReport.ColumnHeadersHeight
             Dim normalFont As Font = Me.DataGridViewReport.Font
-            Dim pinkBrush As New SolidBrush(Color.Pink)
             'Print each visible row.
             For row As Integer = pages(i).startRow To pages(i).startRow + pages(i).rows - 1
                 currentX = CInt((totalWidth - 5 - Me.iLongueurWith) / 2) 'Reset the X coordinate to the print margin.
@@ -561,7 +560,6 @@ Public Class PrintClub
                 currentY += Me.DataGridViewReport.Rows(row).Height
             Next
             Me.DataGridViewReport.Font = normalFont
-            pinkBrush.Dispose()
             ' Each call draws exactly one page and returns; HasMorePages asks for another call. On
             ' the last page startPage goes back to 0, so the next preview or print run starts from
             ' page 0 again.

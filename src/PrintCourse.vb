@@ -688,7 +688,6 @@ Public Class PrintCourse
             'Increment by column header height before printing cell values to get cell values' y position
             srectStartY = topCenterRect.Bottom + DataGridViewReport.ColumnHeadersHeight
 
-            Dim backBr As New SolidBrush(Color.Pink)
             For j As Integer = pages.Item(Index2).startRow To pages.Item(Index2).startRow + pages.Item(Index2).rows - 1
                 'Set rectangle x and y here so that if data area body starts before end of page, margin between vertical headers and body is still centered on page
                 srectStartX = (pageWidth - 5 - iLongueurWith) / 2

@@ -434,7 +434,6 @@ Public Class PrintReport
             ' Rows start just under the header row repeated on this page.
             y = rect.Bottom + Me.DataGridViewReport.ColumnHeadersHeight
 
-            Dim backBr As New SolidBrush(Color.Pink)
             Dim currRow As Integer
 
             For currRow = Me.pages(currPage).startRow To Me.pages(currPage).startRow + Me.pages(currPage).rows - 1
@@ -464,7 +463,6 @@ Public Class PrintReport
                 y += DataGridViewReport.Rows(currRow).Height
 
             Next
-            backBr.Dispose()
 
             ' Only one page is drawn per call. HasMorePages asks for another call, which resumes
             ' at startPage.
