@@ -125,8 +125,8 @@ Module ModuleClassementClub
                                 If String.IsNullOrEmpty(xnodcoureurs.Attributes("Classement").Value) Then
                                     ' A rider found in the event file but without a result gets
                                     ' 999, so the rider loses every lowest-score comparison below.
-                                    voCoureur(cat2.Value & "_Point") = CInt("999")
-                                    voCoureur(cat2.Value & "_Place") = CInt("999")
+                                    voCoureur(cat2.Value & "_Point") = 999
+                                    voCoureur(cat2.Value & "_Place") = 999
                                 Else
                                     ' The string is stored in an Integer column, which the
                                     ' DataTable converts on assignment.
@@ -138,8 +138,8 @@ Module ModuleClassementClub
                             ' place.
                             Case "ROUTE", "POINTS", "SCRATCH", "ELIMINATION"
                                 If String.IsNullOrEmpty(xnodcoureurs.Attributes("Point").Value) Then
-                                    voCoureur(cat2.Value & "_Point") = CInt("999")
-                                    voCoureur(cat2.Value & "_Place") = CInt("999")
+                                    voCoureur(cat2.Value & "_Point") = 999
+                                    voCoureur(cat2.Value & "_Place") = 999
                                 Else
                                     voCoureur(cat2.Value & "_Point") = CInt(xnodcoureurs.Attributes("Point").Value)
                                     voCoureur(cat2.Value & "_Place") = CInt(xnodcoureurs.Attributes("Point").Value)
@@ -147,8 +147,8 @@ Module ModuleClassementClub
                             ' QCM scores from Point but takes its place from Classement.
                             Case "QCM"
                                 If String.IsNullOrEmpty(xnodcoureurs.Attributes("Point").Value) Then
-                                    voCoureur(cat2.Value & "_Point") = CInt("999")
-                                    voCoureur(cat2.Value & "_Place") = CInt("999")
+                                    voCoureur(cat2.Value & "_Point") = 999
+                                    voCoureur(cat2.Value & "_Place") = 999
                                 Else
                                     voCoureur(cat2.Value & "_Point") = CInt(xnodcoureurs.Attributes("Point").Value)
                                     voCoureur(cat2.Value & "_Place") = CInt(xnodcoureurs.Attributes("Classement").Value)

@@ -54,7 +54,7 @@ Module ModuleGeneFichiers
                     ' Every Coureur needs Dossard and Classement attributes, and both must be
                     ' numeric when set, or CInt throws.
                     If String.IsNullOrEmpty(xmlNodeCoureur.Attributes("Classement").Value) Then
-                        dataTableCategories.Rows.Add(CInt(xmlNodeCoureur.Attributes("Dossard").Value), CInt("999"))
+                        dataTableCategories.Rows.Add(CInt(xmlNodeCoureur.Attributes("Dossard").Value), 999)
                     Else
                         dataTableCategories.Rows.Add(CInt(xmlNodeCoureur.Attributes("Dossard").Value), CInt(xmlNodeCoureur.Attributes("Classement").Value))
                     End If
@@ -134,12 +134,12 @@ Module ModuleGeneFichiers
             If xmlNodeClub.Attributes("Classement") IsNot Nothing Then
 
                 If String.IsNullOrEmpty(xmlNodeClub.Attributes("Classement").Value) Then
-                    dataTableClubs.Rows.Add(xmlNodeClub.Attributes("Name").Value, CInt("999"))
+                    dataTableClubs.Rows.Add(xmlNodeClub.Attributes("Name").Value, 999)
                 Else
                     dataTableClubs.Rows.Add(xmlNodeClub.Attributes("Name").Value, CInt(xmlNodeClub.Attributes("Classement").Value))
                 End If
             Else
-                dataTableClubs.Rows.Add(xmlNodeClub.Attributes("Name").Value, CInt("999"))
+                dataTableClubs.Rows.Add(xmlNodeClub.Attributes("Name").Value, 999)
             End If
         Next
 

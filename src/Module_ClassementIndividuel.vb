@@ -65,7 +65,7 @@ Module Module_ClassementIndividuel
 
         For Each xN_Coureur As XmlNode In xD_Coureur.SelectNodes("//COUREURS/" & sCategorie & "/Coureur")
             ' Each total starts at 0, and every event then adds to it.
-            DT.Rows.Add(xN_Coureur.Attributes("Dossard").Value, CInt("0"))
+            DT.Rows.Add(xN_Coureur.Attributes("Dossard").Value, 0)
         Next
 
         '-----------------
@@ -88,7 +88,7 @@ Module Module_ClassementIndividuel
                         If System.String.IsNullOrEmpty(xN_Coureur.Attributes("Classement").Value) Then
                             ' A missing ranking counts as 999, which pushes the total to 999 or
                             ' more and removes the rider from the ranking at the end.
-                            DR(sType & "_Classement") = CInt("999")
+                            DR(sType & "_Classement") = 999
                         Else
                             DR(sType & "_Classement") = xN_Coureur.Attributes("Classement").Value
                         End If
@@ -98,7 +98,7 @@ Module Module_ClassementIndividuel
                     Case "QCM", "ROUTE", "POINTS", "SCRATCH", "ELIMINATION"
 
                         If System.String.IsNullOrEmpty(xN_Coureur.Attributes("Point").Value) Then
-                            DR(sType & "_Point") = CInt("999")
+                            DR(sType & "_Point") = 999
                         Else
                             DR(sType & "_Point") = CInt(xN_Coureur.Attributes("Point").Value)
                         End If

@@ -62,10 +62,10 @@ Public Class PrintClassementClubDetail
             dgv.Visible = True
             ' Start of this club's block height: header, then course rows, referee row and total
             ' row are added below.
-            iIntermediaire = CType(dgv.Height, Integer)
+            iIntermediaire = dgv.Height
             Me.Controls.Add(dgv)
             ' Subtracting one makes the borders of stacked grids overlap instead of doubling.
-            iPosY = CType(iPosY + (dgv.Height - 1), Integer)
+            iPosY = iPosY + (dgv.Height - 1)
 
             ' create la table ligne
             dgv = ModuleClassementClub.Clone(Me.DataGridViewReportLigne, True)
@@ -92,14 +92,14 @@ Public Class PrintClassementClubDetail
                 If xmlNodeData.Attributes.ItemOf("PtsRetenu") Is Nothing Then strPtsRetenue = "" Else strPtsRetenue = xmlNodeData.Attributes.ItemOf("PtsRetenu").Value : iRowTot = CType(iRowTot + CDbl(strPtsRetenue), Integer)
 
                 dgv.Rows.Add(xmlNodeData.Attributes.ItemOf("Name").Value, strPoussin, strPupille1, strPupille2, strBenjamin1, strBenjamin2, strMinime, strPtsProvisoire, strPtsRetenue)
-                iTotalHeight = CType(iTotalHeight + dgv.RowTemplate.Height, Integer)
+                iTotalHeight = iTotalHeight + dgv.RowTemplate.Height
             Next
 
             ' Column headers are hidden, so the grid is exactly as tall as its rows.
             dgv.Height = iTotalHeight
-            iIntermediaire = CType(iIntermediaire + iTotalHeight, Integer)
+            iIntermediaire = iIntermediaire + iTotalHeight
             Me.Controls.Add(dgv)
-            iPosY = CType(iPosY + (dgv.Height - 1), Integer)
+            iPosY = iPosY + (dgv.Height - 1)
 
             ' create la table arbitre
             If FormMenuGENE.bArbitrage Then
@@ -117,9 +117,9 @@ Public Class PrintClassementClubDetail
                 iRowTot = CType(iRowTot + CDbl(strArbitre), Integer)
                 dgv.Rows.Add("ARBITRE", xmlNodeClub.Attributes.ItemOf("PointArbitre").Value, strArbitre, strArbitre)
                 dgv.Height = dgv.RowTemplate.Height
-                iIntermediaire = CType(iIntermediaire + dgv.Height, Integer)
+                iIntermediaire = iIntermediaire + dgv.Height
                 Me.Controls.Add(dgv)
-                iPosY = CType(iPosY + (dgv.Height - 1), Integer)
+                iPosY = iPosY + (dgv.Height - 1)
             End If
 
             ' create la table club
@@ -132,10 +132,10 @@ Public Class PrintClassementClubDetail
             ' to iRowCpt and iRowTot above.
             dgv.Rows.Add(xmlNodeClub.Attributes.ItemOf("Name").Value, "TOTAL", iRowCpt, iRowTot)
             dgv.Height = dgv.RowTemplate.Height
-            iIntermediaire = CType(iIntermediaire + dgv.Height, Integer)
+            iIntermediaire = iIntermediaire + dgv.Height
             Me.Controls.Add(dgv)
             ' Ten units of space separate one club from the next.
-            iPosY = CType(iPosY + (dgv.Height + 10), Integer)
+            iPosY = iPosY + (dgv.Height + 10)
 
         Next
 
@@ -208,7 +208,7 @@ Public Class PrintClassementClubDetail
             End If
         Next
         ' Width of the last page's columns, which PrintPage uses to centre each table.
-        iLongueurWith = CType(colsWidth, Integer)
+        iLongueurWith = colsWidth
 
         maxPagesWide = pages.Keys.Max + 1
 

@@ -363,7 +363,7 @@ Public Class PrintClassementIndividuel
                 ' Nom is kept as written. Prenom gets an upper-case first letter and a lower-case
                 ' rest: "ABC" and "dEF" give "ABC Def". An empty Prenom leaves a trailing space
                 ' after Nom.
-                DataGridViewReport.Rows.Add(CInt("999"), _
+                DataGridViewReport.Rows.Add(999, _
                 objectXMLNODE_COUREUR.Attributes.ItemOf("Dossard").Value, _
                 objectXMLNODE_COUREUR.Attributes.ItemOf("Nom").Value & " " & Microsoft.VisualBasic.Left(objectXMLNODE_COUREUR.Attributes.ItemOf("Prenom").Value, 1).ToUpper & Microsoft.VisualBasic.Mid(objectXMLNODE_COUREUR.Attributes.ItemOf("Prenom").Value, 2).ToLower, _
             FormatLicence(objectXMLNODE_COUREUR.Attributes.ItemOf("Licence").Value), _
@@ -403,7 +403,7 @@ Public Class PrintClassementIndividuel
                         If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value) = True Then
                             ' A missing event rank gets 999, the same convention as the general
                             ' rank.
-                            rowobjet.Cells(CategeForm & "_Classement").value = CInt("999")
+                            rowobjet.Cells(CategeForm & "_Classement").value = 999
                         Else
                             rowobjet.Cells(CategeForm & "_Classement").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value)
                         End If
@@ -412,7 +412,7 @@ Public Class PrintClassementIndividuel
                         rowobjet.Cells(CategeForm & "_Erreur").value = objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Erreur").Value
                         If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Point").Value) = True Then
                             ' An empty QCM Point shows as 999, like an empty rank.
-                            rowobjet.Cells(CategeForm & "_Point").value = CInt("999")
+                            rowobjet.Cells(CategeForm & "_Point").value = 999
                         Else
                             rowobjet.Cells(CategeForm & "_Point").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Point").Value)
                         End If
@@ -426,7 +426,7 @@ Public Class PrintClassementIndividuel
                         rowobjet.Cells(CategeForm & "_P60sRNM").value = objectXMLNODE_CLASSEMENT.Attributes.ItemOf("P60sRNM").Value
                         rowobjet.Cells(CategeForm & "_TTemps").value = objectXMLNODE_CLASSEMENT.Attributes.ItemOf("TTemps").Value
                         If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value) = True Then
-                            rowobjet.Cells(CategeForm & "_Classement").value = CInt("999")
+                            rowobjet.Cells(CategeForm & "_Classement").value = 999
                         Else
                             rowobjet.Cells(CategeForm & "_Classement").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value)
                         End If
@@ -434,14 +434,14 @@ Public Class PrintClassementIndividuel
 
                         rowobjet.Cells(CategeForm & "_Temps").value = objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Temps").Value
                         If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value) = True Then
-                            rowobjet.Cells(CategeForm & "_Classement").value = CInt("999")
+                            rowobjet.Cells(CategeForm & "_Classement").value = 999
                         Else
                             rowobjet.Cells(CategeForm & "_Classement").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value)
                         End If
                     Case "CYCLO_P", "VITESSE_P"
 
                         If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value) = True Then
-                            rowobjet.Cells(CategeForm & "_Classement").value = CInt("999")
+                            rowobjet.Cells(CategeForm & "_Classement").value = 999
                         Else
                             rowobjet.Cells(CategeForm & "_Classement").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value)
                         End If
@@ -450,7 +450,7 @@ Public Class PrintClassementIndividuel
                         rowobjet.Cells(CategeForm & "_Temps").value = objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Temps").Value
 
                         If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value) = True Then
-                            rowobjet.Cells(CategeForm & "_Classement").value = CInt("999")
+                            rowobjet.Cells(CategeForm & "_Classement").value = 999
                         Else
                             rowobjet.Cells(CategeForm & "_Classement").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value)
                         End If
@@ -465,7 +465,7 @@ Public Class PrintClassementIndividuel
                             rowobjet.Cells(CategeForm & "_Classement").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Classement").Value)
                         End If
                         If String.IsNullOrEmpty(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Point").Value) = True Then
-                            rowobjet.Cells(CategeForm & "_Point").value = CInt("999")
+                            rowobjet.Cells(CategeForm & "_Point").value = 999
                         Else
                             rowobjet.Cells(CategeForm & "_Point").value = CInt(objectXMLNODE_CLASSEMENT.Attributes.ItemOf("Point").Value)
                         End If

@@ -370,7 +370,7 @@ Public Class PrintCourse
                     ' An empty place becomes 999 so unranked riders sort after ranked ones: places
                     ' 1, 2 and a blank print as 1, 2, 999. Non-numeric text makes CInt throw.
                     If String.IsNullOrEmpty(nodeClassement.Attributes("Classement").Value) Then
-                        Row.Cells(locVariable4 + "_Classement").value = CInt("999")
+                        Row.Cells(locVariable4 + "_Classement").value = 999
                     Else
                         Row.Cells(locVariable4 + "_Classement").value = CInt(nodeClassement.Attributes("Classement").Value)
                     End If
@@ -379,7 +379,7 @@ Public Class PrintCourse
                     ' QCM sorts on points, so an empty value gets the same 999 rule as a missing
                     ' place.
                     If String.IsNullOrEmpty(nodeClassement.Attributes("Point").Value) Then
-                        Row.Cells(locVariable4 + "_Point").value = CInt("999")
+                        Row.Cells(locVariable4 + "_Point").value = 999
                     Else
                         Row.Cells(locVariable4 + "_Point").value = CInt(nodeClassement.Attributes("Point").Value)
                     End If
@@ -392,33 +392,33 @@ Public Class PrintCourse
                     Row.Cells(locVariable4 + "_P60sRNM").value = nodeClassement.Attributes("P60sRNM").Value
                     Row.Cells(locVariable4 + "_TTemps").value = nodeClassement.Attributes("TTemps").Value
                     If String.IsNullOrEmpty(nodeClassement.Attributes("Classement").Value) Then
-                        Row.Cells(locVariable4 + "_Classement").value = CInt("999")
+                        Row.Cells(locVariable4 + "_Classement").value = 999
                     Else
                         Row.Cells(locVariable4 + "_Classement").value = CInt(nodeClassement.Attributes("Classement").Value)
                     End If
                 Case "CYCLO_T"
                     Row.Cells(locVariable4 + "_Temps").value = nodeClassement.Attributes("Temps").Value
                     If String.IsNullOrEmpty(nodeClassement.Attributes("Classement").Value) Then
-                        Row.Cells(locVariable4 + "_Classement").value = CInt("999")
+                        Row.Cells(locVariable4 + "_Classement").value = 999
                     Else
                         Row.Cells(locVariable4 + "_Classement").value = CInt(nodeClassement.Attributes("Classement").Value)
                     End If
                 Case "CYCLO_P", "VITESSE_P"
                     If String.IsNullOrEmpty(nodeClassement.Attributes("Classement").Value) Then
-                        Row.Cells(locVariable4 + "_Classement").value = CInt("999")
+                        Row.Cells(locVariable4 + "_Classement").value = 999
                     Else
                         Row.Cells(locVariable4 + "_Classement").value = CInt(nodeClassement.Attributes("Classement").Value)
                     End If
                 Case "VITESSE_T", "VITESSE"
                     Row.Cells(locVariable4 + "_Temps").value = nodeClassement.Attributes("Temps").Value
                     If String.IsNullOrEmpty(nodeClassement.Attributes("Classement").Value) Then
-                        Row.Cells(locVariable4 + "_Classement").value = CInt("999")
+                        Row.Cells(locVariable4 + "_Classement").value = 999
                     Else
                         Row.Cells(locVariable4 + "_Classement").value = CInt(nodeClassement.Attributes("Classement").Value)
                     End If
                 Case "ROUTE", "POINTS", "SCRATCH", "ELIMINATION"
                     If String.IsNullOrEmpty(nodeClassement.Attributes("Classement").Value) Then
-                        Row.Cells(locVariable4 + "_Classement").value = CInt("999")
+                        Row.Cells(locVariable4 + "_Classement").value = 999
                     Else
                         Row.Cells(locVariable4 + "_Classement").value = CInt(nodeClassement.Attributes("Classement").Value)
                     End If

@@ -626,7 +626,7 @@ Public Class PrintReport
             ' An empty Classement becomes 999 so unranked riders sort after ranked ones. Values
             ' are stored as Integer, so the ascending sort is numeric and 2 comes before 10.
             If String.IsNullOrEmpty(poNode_T.Attributes("Classement").Value) Then
-                DataGridViewReport.Rows.Add(CInt("999"), poNode_T.Attributes("Dossard").Value, poNode_T.Attributes("Nom").Value + " " + poNode_T.Attributes("Prenom").Value, FormatLicence(poNode_T.Attributes("Licence").Value), poNode_T.Attributes("Club").Value, poNode_T.Attributes("Categorie").Value, poNode_T.Attributes("Point").Value)
+                DataGridViewReport.Rows.Add(999, poNode_T.Attributes("Dossard").Value, poNode_T.Attributes("Nom").Value + " " + poNode_T.Attributes("Prenom").Value, FormatLicence(poNode_T.Attributes("Licence").Value), poNode_T.Attributes("Club").Value, poNode_T.Attributes("Categorie").Value, poNode_T.Attributes("Point").Value)
             Else
                 DataGridViewReport.Rows.Add(CInt(poNode_T.Attributes("Classement").Value), poNode_T.Attributes("Dossard").Value, poNode_T.Attributes("Nom").Value + " " + poNode_T.Attributes("Prenom").Value, FormatLicence(poNode_T.Attributes("Licence").Value), poNode_T.Attributes("Club").Value, poNode_T.Attributes("Categorie").Value, poNode_T.Attributes("Point").Value)
             End If
@@ -729,21 +729,21 @@ Public Class PrintReport
                     poCol.Cells(pstrtteDosStatus & "_P30s").value = poNode_C.Attributes("P30s").Value
                     poCol.Cells(pstrtteDosStatus & "_TTemps").value = poNode_C.Attributes("TTemps").Value
                     If String.IsNullOrEmpty(poNode_C.Attributes("Classement").Value) Then
-                        poCol.Cells(pstrtteDosStatus & "_Classement").value = CInt("999")
+                        poCol.Cells(pstrtteDosStatus & "_Classement").value = 999
                     Else
                         poCol.Cells(pstrtteDosStatus & "_Classement").value = CInt(poNode_C.Attributes("Classement").Value)
                     End If
                 Case "CYCLO_T"
                     poCol.Cells(pstrtteDosStatus & "_Temps").value = poNode_C.Attributes("Temps").Value
                     If String.IsNullOrEmpty(poNode_C.Attributes("Classement").Value) Then
-                        poCol.Cells(pstrtteDosStatus & "_Classement").value = CInt("999")
+                        poCol.Cells(pstrtteDosStatus & "_Classement").value = 999
                     Else
                         poCol.Cells(pstrtteDosStatus & "_Classement").value = CInt(poNode_C.Attributes("Classement").Value)
                     End If
 
                 Case "CYCLO_P", "VITESSE_P"
                     If String.IsNullOrEmpty(poNode_C.Attributes("Classement").Value) Then
-                        poCol.Cells(pstrtteDosStatus & "_Classement").value = CInt("999")
+                        poCol.Cells(pstrtteDosStatus & "_Classement").value = 999
                     Else
                         poCol.Cells(pstrtteDosStatus & "_Classement").value = CInt(poNode_C.Attributes("Classement").Value)
                     End If
@@ -751,7 +751,7 @@ Public Class PrintReport
                 Case "VITESSE_T", "VITESSE"
                     poCol.Cells(pstrtteDosStatus & "_Temps").value = poNode_C.Attributes("Temps").Value
                     If String.IsNullOrEmpty(poNode_C.Attributes("Classement").Value) Then
-                        poCol.Cells(pstrtteDosStatus & "_Classement").value = CInt("999")
+                        poCol.Cells(pstrtteDosStatus & "_Classement").value = 999
                     Else
                         poCol.Cells(pstrtteDosStatus & "_Classement").value = CInt(poNode_C.Attributes("Classement").Value)
                     End If
@@ -766,7 +766,7 @@ Public Class PrintReport
                         poCol.Cells(pstrtteDosStatus & "_Classement").value = CInt(poNode_C.Attributes("Classement").Value)
                     End If
                     If String.IsNullOrEmpty(poNode_C.Attributes("Point").Value) Then
-                        poCol.Cells(pstrtteDosStatus & "_Point").value = CInt("999")
+                        poCol.Cells(pstrtteDosStatus & "_Point").value = 999
                     Else
                         poCol.Cells(pstrtteDosStatus & "_Point").value = CInt(poNode_C.Attributes("Point").Value)
                     End If
