@@ -323,7 +323,7 @@ Public Class FormAddDelCoureurs
     ''' Despite its name this handles Selecting, which is raised before the tab changes.
     ''' e.TabPageIndex is therefore the incoming page, and the sizing uses that page's grid.
     ''' </summary>
-    Private Sub TabControl_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs) Handles TabControl.Selecting
+    Private Sub TabControl_Selecting(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs) Handles TabControl.Selecting
         Dim locDataGridViewTab As DataGridView
         Dim vintGlbScroll As Integer
         Dim vintIndiceATraiter As Integer

@@ -156,7 +156,7 @@ Public Class FormCourseSerie
 
     End Sub
 
-    Private Sub FormCourseChrono_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub FormCourseSerie_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Dim XmlDocumentChrono As Xml.XmlDocument
         Dim XmlNodeClass As Xml.XmlNode
         Dim strChemin As String ' Chemin et nom du fichier

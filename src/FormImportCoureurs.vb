@@ -359,7 +359,7 @@ Public Class FormImportCoureurs
     ''' Handles Selecting rather than SelectedIndexChanged, so the window is resized for the target
     ''' tab before it is shown.
     ''' </summary>
-    Private Sub TabControl_SelectedIndexChanged(sender As Object, e As TabControlCancelEventArgs) Handles TabControl.Selecting
+    Private Sub TabControl_Selecting(sender As Object, e As TabControlCancelEventArgs) Handles TabControl.Selecting
         Dim dgwCoureur As DataGridView
 
         Select TabControl.TabPages.Item(e.TabPageIndex).Text

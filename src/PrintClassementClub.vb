@@ -40,10 +40,10 @@ Public Class PrintClassementClub
 
     End Sub
 
-    Private Sub PrintClub_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub PrintClassementClub_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
     End Sub
-    Private Sub PrintClub_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub PrintClassementClub_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         FormMenuGENE.Enabled = True
         FormMenuGENE.Activate()
     End Sub

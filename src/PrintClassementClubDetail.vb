@@ -26,10 +26,10 @@ Public Class PrintClassementClubDetail
         Me.Visible = False
     End Sub
 
-    Private Sub PrintClub_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub PrintClassementClubDetail_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
-    Private Sub PrintClub_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub PrintClassementClubDetail_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Runs on the Close call made after the preview dialog returns.
         FormMenuGENE.Enabled = True
         FormMenuGENE.Activate()

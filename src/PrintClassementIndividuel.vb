@@ -96,11 +96,11 @@ Public Class PrintClassementIndividuel
         Me.Visible = False
 
     End Sub
-    Private Sub PrintEmargement_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub PrintClassementIndividuel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
 
     End Sub
-    Private Sub PrintEmargement_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub PrintClassementIndividuel_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Undoes the disabling done in the constructor.
         FormMenuGENE.Enabled = True
