@@ -90,14 +90,20 @@ End Class
 
 Public Class AjoutSuppressionTests
 
-    <Fact>
-    Public Sub AjouterPuisSupprimerUnCoureur()
-        Dim oMenu = Importer("CheckBox_ROUTE_PO_JEUX")
+    ''' <summary>Opens the add/remove window on POUSSINS.</summary>
+    Private Function OuvrirPoussins(ByVal oMenu As LogicielEcoleVelo.FormMenuGENE) As LogicielEcoleVelo.FormAddDelCoureurs
         oMenu.ButtonAddDelCoureurs.PerformClick()
         Attendre()
         Dim oForm = Application.OpenForms.OfType(Of LogicielEcoleVelo.FormAddDelCoureurs)().First()
         oForm.ComboBoxCategories.SelectedItem = "POUSSINS"
         Attendre()
+        Return oForm
+    End Function
+
+    <Fact>
+    Public Sub AjouterPuisSupprimerUnCoureur()
+        Dim oMenu = Importer("CheckBox_ROUTE_PO_JEUX")
+        Dim oForm = OuvrirPoussins(oMenu)
 
         Repondre("OK")
         Cliquer(oForm.DataGridViewADD, Ligne(oForm.DataGridViewADD, 4))
@@ -121,11 +127,7 @@ Public Class AjoutSuppressionTests
     <Fact>
     Public Sub UnClubQuiGardeUnPreLicencieResteDansLaListe()
         Dim oMenu = Importer("CheckBox_ROUTE_PO_JEUX", "CheckBox_ROUTE_PL_JEUX")
-        oMenu.ButtonAddDelCoureurs.PerformClick()
-        Attendre()
-        Dim oForm = Application.OpenForms.OfType(Of LogicielEcoleVelo.FormAddDelCoureurs)().First()
-        oForm.ComboBoxCategories.SelectedItem = "POUSSINS"
-        Attendre()
+        Dim oForm = OuvrirPoussins(oMenu)
         Repondre("OK")
         Cliquer(oForm.DataGridViewDEL, Ligne(oForm.DataGridViewDEL, 2))
         Assert.Equal("1", Xml("LstClubs.xml").SelectSingleNode("/CLUBS/Club[@Name='ES CHOLET']/@PL").Value)
