@@ -804,9 +804,6 @@ Public Class PrintClassementIndividuel
 
         Next
 
-        ' This is the width of the last column group only; PrintPage recomputes it for each page
-        ' it draws.
-        Me.iLongueurWith = currentPageWidth
 
         ' Get the maximum number of pages needed to print across the paper
         maxPagesWide = pages.Keys.Max + 1

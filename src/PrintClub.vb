@@ -429,9 +429,6 @@ Public Class PrintClub
                 End If
             End If
         Next col
-        ' Width of the columns on the last horizontal page; PrintPage recomputes it for each page it draws.
-        ' With a single page across it is the whole table width.
-        Me.iLongueurWith = currentWidth
         ' Keys of the first band run from 0 without gaps, so the largest plus one is the number of
         ' pages across.
         Me.maxPagesWide = pages.Keys.Max + 1
@@ -509,10 +506,7 @@ Public Class PrintClub
 
         'Beyond page one, page two..
         For i As Integer = startPage To pages.Count - 1
-            Me.iLongueurWith = 0
-            For column As Integer = pages(i).startCol To pages(i).startCol + pages(i).columns - 1
-                Me.iLongueurWith += Me.DataGridViewReport.Columns(column).Width
-            Next
+            Me.iLongueurWith = Enumerable.Range(pages(i).startCol, pages(i).columns).Sum(Function(c) Me.DataGridViewReport.Columns(c).Width)
             'First determine the x coordinate, this is offset (centering) 
             currentX = CInt((totalWidth - 5 - Me.iLongueurWith) / 2) 'Acts as a resetter to line up the columns.
             currentY = titleRect.Bottom

@@ -309,9 +309,6 @@ Public Class PrintReport
             End If
         Next
 
-        ' After the loop currWidth holds only the width of the last column block. PrintPage
-        ' recomputes the width of each page's column block to centre it.
-        Me.iLongueurWith = currWidth
         ' Keys are contiguous from 0 here, so Max + 1 is the number of pages across.
         maxPagesWide = pages.Keys.Max + 1
 
