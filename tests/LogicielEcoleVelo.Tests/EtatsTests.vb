@@ -24,9 +24,7 @@ Public Class EtatsTests
         Assert.False(oMenu.Enabled)
 
         Dim iPages As Integer = 0
-        AddHandler oEtat.PrintDocument1.PrintPage, Sub(s, e) iPages += 1
-        Quand("PrintPreviewDialog", Sub(f) f.Close())
-        oEtat.ButtonPrinter.PerformClick()
+        Apercu(Sub() oEtat.ButtonPrinter.PerformClick(), iPages)
         Assert.Equal(1, iPages)
         oEtat.Close()
         Assert.True(oMenu.Enabled)
