@@ -177,7 +177,7 @@ Public Class PrintClassementClubDetail
 
         ' Fixed printable area in page units. PrintPage uses the same 830 by 1170 figures.
         width = 830
-        height = 1170 - LabelEtat.Height - 50
+        height = 1170 - LabelEtat.Height
 
         Dim page As Integer = 0
         pages.Add(page, Nothing)
@@ -214,8 +214,8 @@ Public Class PrintClassementClubDetail
 
         page = 0
         Dim rows As Integer = 0 ' reset the count of rows for the current page
-        ' 53 units are kept at the top of every page for the title.
-        Dim rowHeight As Integer = 53 + 0 ' reset the height of a page
+        ' The title takes the top 20 + LabelEtat.Height units of every page, as in PrintPage.
+        Dim rowHeight As Integer = 20 + LabelEtat.Height ' reset the height of a page
         Dim row As Integer, rowHgt As Integer
         ' Grids come back in the order they were added: the four hidden templates first, then for
         ' each club its header, course rows, optional referee row and total. The page-break logic
@@ -227,7 +227,7 @@ Public Class PrintClassementClubDetail
                 If dgv.Name Like "DataGridViewReportHeader*" Then
                     ' Same block-height test as in PrintPage, so the number of pages counted here
                     ' follows the breaks made while drawing.
-                    If rowHeight + iIntermediaire < height Then
+                    If rowHeight + iIntermediaire <= height Then
                         ' Ajoute le DatagridView sur la page
                         rowHeight += dgv.ColumnHeadersHeight + 10
                         rows += 1
@@ -244,7 +244,7 @@ Public Class PrintClassementClubDetail
                         Next
                         ' Affecte la page courante le DatagridView
                         rows = 1
-                        rowHeight = 53 + dgv.ColumnHeadersHeight + 10
+                        rowHeight = 20 + LabelEtat.Height + dgv.ColumnHeadersHeight + 10
                     End If
                 End If
                 ' Referee grids are created only when bArbitrage is set. The same flag gates them

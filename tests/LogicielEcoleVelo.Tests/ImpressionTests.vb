@@ -79,7 +79,7 @@ Public Class ImpressionTests
 
     <Fact>
     Public Sub LeClassementDesClubsEtSonDetail()
-        Dim oMenu = Importer("CheckBox_ROUTE_PO_JEUX", "CheckBox_ROUTE_PU_JEUX")
+        Dim oMenu = Importer("CheckBox_ROUTE_PO_JEUX", "CheckBox_ROUTE_PU_JEUX", "CheckBox_ROUTE_PO_QCM")
         oMenu.ButtonClassClub.PerformClick()
         Assert.True(oMenu.ToolStripMenuItem_ClassClub.Enabled)
 
@@ -88,6 +88,20 @@ Public Class ImpressionTests
         Ferme(oMenu)
         Dim aDetail = Apercu(Sub() oMenu.ToolStripMenuItem_DetailClub.PerformClick())
         Assert.NotEmpty(aDetail)
+        Ferme(oMenu)
+
+        ' Nine clubs of two races fill one page, which is printed once
+        Dim oClubs = Xml("LstClubs.xml")
+        Dim oRacine = oClubs.SelectSingleNode("/CLUBS")
+        While oRacine.ChildNodes.Count < 9
+            Dim oClub = CType(oRacine.FirstChild.CloneNode(True), XmlElement)
+            oClub.SetAttribute("Name", "CLUB " & oRacine.ChildNodes.Count)
+            oRacine.AppendChild(oClub)
+        End While
+        oClubs.Save(IO.Path.Combine(Dossier, "DATA", "LstClubs.xml"))
+        Dim iPages As Integer
+        Apercu(Sub() oMenu.ToolStripMenuItem_DetailClub.PerformClick(), iPages)
+        Assert.Equal(1, iPages)
         Ferme(oMenu)
     End Sub
 
