@@ -48,6 +48,9 @@ Module ModuleGestionCoureurs
                     ' Column order expected in each sheet: 0 Dossard, 1 Nom, 2 Prenom, 3 Club, 4
                     ' Annee, 5 Licence, 6 Categorie.
                     For MyRow = 0 To MySet.Tables(0).Rows.Count - 1
+                        ' A present row without a numeric bib is left out: every event finds its
+                        ' riders by bib.
+                        If Not IsNumeric(MySet.Tables(0).Rows(MyRow).Item(0).ToString) Then Continue For
                         writer.WriteStartElement("Coureur")
                         writer.WriteAttributeString("Point", "", "")
                         writer.WriteAttributeString("Classement", "", "")
@@ -104,7 +107,9 @@ Module ModuleGestionCoureurs
                     Next MyRow
                     writer.WriteEndElement() '/benjamins-f
                 Catch ex As Exception
-
+                    ' A sheet that cannot be read ends its category there. The category is closed
+                    ' so that the next categories are not written inside it.
+                    writer.WriteEndElement()
                 End Try
             End If
         Next

@@ -51,6 +51,29 @@ Public Class ImportInternetTests
     End Sub
 
     <Fact>
+    Public Sub UnPresentSansDossardNArretePasLImport()
+        Dim oMenu = Ouvrir({"CHECKED-ROUTE/CheckBox_ROUTE_PO_JEUX", "True", "CHECKED-ROUTE/CheckBox_ROUTE_PU_JEUX", "True"},
+                           {New Object() {1, "E", "Jean", "ABSENT", "H", "12345678904", "Poussin", "", "VC Nantes", "", "", "01/02/2010"}})
+        ' The first present POUSSINS rider has lost his bib
+        Dim sFichier = IO.Path.Combine(Dossier, "INDATA", "LstCoureurs.xls")
+        Dim oClasseur As NPOI.HSSF.UserModel.HSSFWorkbook
+        Using oFlux As New IO.FileStream(sFichier, IO.FileMode.Open, IO.FileAccess.Read)
+            oClasseur = New NPOI.HSSF.UserModel.HSSFWorkbook(oFlux)
+        End Using
+        oClasseur.GetSheet("POUSSINS").GetRow(1).GetCell(0).SetCellValue("")
+        Using oFlux As New IO.FileStream(sFichier, IO.FileMode.Create)
+            oClasseur.Write(oFlux)
+        End Using
+        Quand("FormImportCoureurs", Sub(f) CType(f, LogicielEcoleVelo.FormImportCoureurs).ButtonImporter.PerformClick())
+        oMenu.ButtonImpEngInternet.PerformClick()
+        Attendre()
+
+        Dim oCoureurs = Xml("LstCoureurs.xml")
+        Assert.Equal({"2", "3", "4"}, oCoureurs.SelectNodes("/COUREURS/POUSSINS/Coureur/@Dossard").Cast(Of XmlNode).Select(Function(n) n.Value))
+        Assert.Equal({"11"}, oCoureurs.SelectNodes("/COUREURS/PUPILLES/Coureur/@Dossard").Cast(Of XmlNode).Select(Function(n) n.Value))
+    End Sub
+
+    <Fact>
     Public Sub LesEngagesVontDansLaCategorieDeLeurSexe()
         Dim oMenu = Ouvrir({"CHECKED-ROUTE/CheckBox_ROUTE_BE_G_JEUX", "True", "CHECKED-ROUTE/CheckBox_ROUTE_BE_F_JEUX", "True"},
                            {New Object() {1, "E", "Max", "BLANC", "H", "12345678923", "Benjamin", "", "VC Nantes", "", "", "01/02/2007"},
